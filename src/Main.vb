@@ -194,7 +194,7 @@ Module Main
             End If
 
             Dim dbdf As New DBDefinitionFile(_Parameters.DBShemaFilePath)
-            sysDBInfo = New SysDBInfo(_Parameters.ProviderName, _Parameters.ConnectionString)
+            sysDBInfo = New SysDBInfo(_Parameters.ProviderName, _Parameters.GetConnectionString())
 
             appId = dbdf.Product
 
@@ -429,7 +429,7 @@ Module Main
         Dim sb As New Text.StringBuilder
         Dim asm = Reflection.Assembly.GetExecutingAssembly
         Dim asmName = asm.GetName
-        Dim fileInfo = FileVersionInfo.GetVersionInfo(asm.CodeBase.Replace("file:///", "").Replace("/", "\"))
+        Dim fileInfo = FileVersionInfo.GetVersionInfo(New Uri(asm.CodeBase).LocalPath)
 
         Dim ver As Version = Version.Parse(fileInfo.FileVersion)
 

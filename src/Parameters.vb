@@ -1,9 +1,9 @@
 Imports System.ComponentModel
 Imports System.Text
 Imports System.Data.Common
-Imports Atus.Core
-Imports Atus.Data.Core
-Imports Atus.Data.Info
+Imports Ixtelix.Core
+Imports Ixtelix.Data.Core
+Imports Ixtelix.Data.Info
 
 ''' <summary>
 ''' Objekt in dem alle Einstellungen gespeichert werden
