@@ -2,12 +2,12 @@ Option Strict Off
 Imports System.Activities
 Imports System.Activities.XamlIntegration
 Imports Entity.DBShema
-Imports Atus.Data.Info
+Imports Ixtelix.Data.Info
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports System.IO
-Imports Atus.Log
-Imports Atus.Data.Extensions
-Imports Atus.Core.SysCoreFunctions
+Imports Ixtelix.Log
+Imports Ixtelix.Data.Extensions
+Imports Ixtelix.Core.SysCoreFunctions
 Imports DBMigration.SqlScriptGenerator
 
 Partial Public Class Workflow1
@@ -325,18 +325,18 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr124GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Atus.Data.Info.DatabaseInfo)) = Function() Params.DBInfo
+            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Ixtelix.Data.Info.DatabaseInfo)) = Function() Params.DBInfo
             Return Me.RewriteExpressionTree(value)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
-        Public Function [__Expr124Get]() As Atus.Data.Info.DatabaseInfo
+        Public Function [__Expr124Get]() As Ixtelix.Data.Info.DatabaseInfo
             ' Returns the same value as __Expr157Get. Both exist because each expression has its
             ' own entry.
             Return Params.DBInfo
         End Function
         
-        Public Function ValueType___Expr124Get() As Atus.Data.Info.DatabaseInfo
+        Public Function ValueType___Expr124Get() As Ixtelix.Data.Info.DatabaseInfo
             Me.GetValueTypeValues()
             Return Me.__Expr124Get
         End Function
@@ -376,16 +376,16 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr157GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Atus.Data.Info.DatabaseInfo)) = Function() Params.DBInfo
+            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Ixtelix.Data.Info.DatabaseInfo)) = Function() Params.DBInfo
             Return Me.RewriteExpressionTree(value)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
-        Public Function [__Expr157Get]() As Atus.Data.Info.DatabaseInfo
+        Public Function [__Expr157Get]() As Ixtelix.Data.Info.DatabaseInfo
             Return Params.DBInfo
         End Function
         
-        Public Function ValueType___Expr157Get() As Atus.Data.Info.DatabaseInfo
+        Public Function ValueType___Expr157Get() As Ixtelix.Data.Info.DatabaseInfo
             Me.GetValueTypeValues()
             Return Me.__Expr157Get
         End Function

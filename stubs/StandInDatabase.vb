@@ -72,7 +72,7 @@ Namespace Global.Ixtelix.Data
         End Property
 
         Public Sub Record(batches As IEnumerable(Of String))
-            Using sw As New StreamWriter(BatchesFile, True, Encoding.UTF8)
+            Using sw As New StreamWriter(BatchesFile, True, New UTF8Encoding(False))
                 For Each batch As String In batches
                     sw.WriteLine(batch)
                     sw.WriteLine("GO")

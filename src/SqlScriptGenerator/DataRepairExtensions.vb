@@ -3,6 +3,7 @@ Imports System.Runtime.CompilerServices
 Imports System.Text
 Imports Entity.DBShema
 Imports Ixtelix.Data.Core
+Imports Ixtelix.Data.Info
 
 Namespace SqlScriptGenerator
 
@@ -43,6 +44,27 @@ Namespace SqlScriptGenerator
             Next
             File.WriteAllText(fileName, sb.ToString(), Encoding.UTF8)
         End Sub
+
+        ''' <summary>
+        ''' Writes the repair script for the last version and runs it on the database in one
+        ''' transaction. On an error the transaction is rolled back and the error thrown on.
+        ''' </summary>
+        <Extension>
+        Public Function RepairRelationData(dbdf As DBDefinitionFile, dbInfo As DatabaseInfo, scriptPath As String, provider As ProviderName, connectionString As String) As Boolean
+            CreateRepairForeignKeyDataScript(dbdf, scriptPath, 0, provider, connectionString, False)
+            Dim exec As New ExecuteSqlScript With {.ScriptFilePath = scriptPath, .DBInfo = dbInfo}
+            If Not exec.BeginTransaction() Then Throw New InvalidOperationException(exec.ErrText)
+            Try
+                For Each cmd As String In exec.CommandStrings
+                    exec.ExecuteCommand(cmd)
+                Next
+                exec.Commit()
+            Catch ex As Exception
+                exec.Rollback()
+                Throw New InvalidOperationException($"Die Relationen-Daten konnten nicht repariert werden: {If(exec.ErrText = "", ex.Message, exec.ErrText)}", ex)
+            End Try
+            Return True
+        End Function
 
         ''' <summary>Rows of the child table (alias c) that have a key and find no parent row.</summary>
         Private Function OrphanCondition(rel As Relation) As String

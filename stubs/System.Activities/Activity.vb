@@ -201,6 +201,14 @@ Namespace Global.System.Activities
         End Function
     End Class
 
+    Public Class WorkflowTerminatedException
+        Inherits Exception
+
+        Public Sub New(message As String, innerException As Exception)
+            MyBase.New(message, innerException)
+        End Sub
+    End Class
+
     Public NotInheritable Class WorkflowInvoker
         Private Sub New()
         End Sub

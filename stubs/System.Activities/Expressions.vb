@@ -29,7 +29,7 @@ Namespace Global.System.Activities.Expressions
             Dim refs As List(Of LocationReference) = env.VisibleReferences()
             Dim id As Integer = -1
             If root Is Nothing OrElse Not root.CanExecuteExpression(text, isReference, refs, id) Then
-                Throw New InvalidOperationException($"Für den Ausdruck ""{text}"" gibt es in seinem Bereich keine kompilierte Form.")
+                Throw New InvalidOperationException($"Für den Ausdruck ""{text}"" gibt es in seinem Bereich ({String.Join(", ", refs.Select(Function(r) r.Name & ":" & r.Type.Name))}) keine kompilierte Form.")
             End If
             Return root.InvokeExpression(id, refs, New ActivityContext(env))
         End Function

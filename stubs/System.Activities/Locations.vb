@@ -282,6 +282,7 @@ Namespace Global.System.Activities
         End Sub
     End Class
 
+    <System.Windows.Markup.ContentProperty("Handler")>
     Public NotInheritable Class ActivityAction(Of T)
         Inherits ActivityDelegate
 
@@ -292,6 +293,7 @@ Namespace Global.System.Activities
         End Function
     End Class
 
+    <System.Windows.Markup.ContentProperty("Handler")>
     Public NotInheritable Class ActivityAction(Of T1, T2, T3, T4)
         Inherits ActivityDelegate
 

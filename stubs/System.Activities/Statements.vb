@@ -92,7 +92,7 @@ Namespace Global.System.Activities.Statements
         Friend Overrides Sub Run(env As ExecutionScope)
             Try
                 [Try]?.Run(env)
-            Catch ex As Exception When Catches.Any(Function(c) c.ExceptionType.IsInstanceOfType(ex))
+            Catch ex As Exception When Not TypeOf ex Is WorkflowTerminatedException AndAlso Catches.Any(Function(c) c.ExceptionType.IsInstanceOfType(ex))
                 Dim handler As [Catch] = Catches.First(Function(c) c.ExceptionType.IsInstanceOfType(ex))
                 handler.Handle(ex, env)
             Finally
@@ -133,6 +133,40 @@ Namespace Global.System.Activities.Statements
 
         Friend Overrides Sub Run(env As ExecutionScope)
             ExceptionDispatchInfo.Capture(CType(Exception.CreateLocation(env).Value, Exception)).Throw()
+        End Sub
+    End Class
+
+    ''' <summary>Runs the case whose key equals Expression, else Default.</summary>
+    <ContentProperty("Cases")>
+    Public NotInheritable Class Switch(Of T)
+        Inherits Activity
+
+        Public Property Expression As InArgument(Of T)
+
+        Public ReadOnly Property Cases As IDictionary(Of T, Activity) = New Dictionary(Of T, Activity)
+
+        Public Property [Default] As Activity
+
+        Friend Overrides Sub Run(env As ExecutionScope)
+            Dim key As T = CType(Expression.CreateLocation(env).Value, T)
+            Dim selected As Activity = Nothing
+            If key Is Nothing OrElse Not Cases.TryGetValue(key, selected) Then selected = [Default]
+            selected?.Run(env)
+        End Sub
+    End Class
+
+    ''' <summary>Ends the whole workflow: WorkflowInvoker.Invoke throws, no TryCatch of the workflow catches it.</summary>
+    Public NotInheritable Class TerminateWorkflow
+        Inherits Activity
+
+        Public Property Reason As InArgument(Of String)
+
+        Public Property Exception As InArgument(Of Exception)
+
+        Friend Overrides Sub Run(env As ExecutionScope)
+            Dim cause As Exception = If(Exception Is Nothing, Nothing, CType(Exception.CreateLocation(env).Value, Exception))
+            Dim text As String = If(Reason Is Nothing, cause?.Message, CStr(Reason.CreateLocation(env).Value))
+            Throw New WorkflowTerminatedException(text, cause)
         End Sub
     End Class
 
@@ -227,7 +261,7 @@ Namespace Global.System.Activities.Statements
 
         Friend Overrides Sub Run(env As ExecutionScope)
             Dim target As ActivityDelegate = If(_source IsNot Nothing, _source(), Action)
-            Dim values() As Object = {Argument1, Argument2, Argument3, Argument4}.Select(Function(a) If(a Is Nothing, Nothing, a.CreateLocation(env).Value)).ToArray()
+            Dim values() As Object = New Argument() {Argument1, Argument2, Argument3, Argument4}.Select(Function(a) If(a Is Nothing, Nothing, a.CreateLocation(env).Value)).ToArray()
             target?.Invoke(values)
         End Sub
     End Class

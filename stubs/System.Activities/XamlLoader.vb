@@ -115,7 +115,14 @@ Namespace Global.System.Activities.XamlIntegration
 
         Private Sub SetFromElements(obj As Object, prop As PropertyInfo, children As IEnumerable(Of XElement))
             Dim pt As Type = prop.PropertyType
-            If GetType(IList).IsAssignableFrom(pt) Then
+            If GetType(IDictionary).IsAssignableFrom(pt) OrElse pt.IsGenericType AndAlso pt.GetGenericTypeDefinition() Is GetType(IDictionary(Of ,)) Then
+                Dim dict As Object = prop.GetValue(obj)
+                Dim keyType As Type = pt.GetGenericArguments()(0)
+                For Each child As XElement In children
+                    Dim key As Object = ConvertText(child.Attribute(XName.Get("Key", XamlNamespace)).Value, keyType)
+                    dict.GetType().GetMethod("Add").Invoke(dict, {key, CreateObject(child)})
+                Next
+            ElseIf GetType(IList).IsAssignableFrom(pt) Then
                 Dim list As IList = CType(prop.GetValue(obj), IList)
                 For Each child As XElement In children
                     list.Add(CreateObject(child))
@@ -217,7 +224,8 @@ Namespace Global.System.Activities.XamlIntegration
             If String.IsNullOrEmpty(asmName) Then Return {_root.GetType().Assembly}
             Dim loaded As Assembly() = AppDomain.CurrentDomain.GetAssemblies().Where(Function(a) a.GetName().Name = asmName).ToArray()
             If loaded.Length > 0 Then Return loaded
-            Return {Assembly.Load(asmName)}
+            ' A library that stands in for another one holds its types under the same names.
+            Return AppDomain.CurrentDomain.GetAssemblies()
         End Function
     End Class
 
