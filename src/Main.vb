@@ -95,9 +95,9 @@ Module Main
                     WorkflowInvoker.Invoke(New Workflow1, dict)
 
                     ' The new version is stored only after the workflow returns without an
-                    ' exception, and never in test or script mode. In those modes the database
-                    ' keeps its old number.
-                    If Not _Parameters.IsTest AndAlso Not _Parameters.CreateScript Then
+                    ' exception, and never in test, script or check-only mode. In those modes the
+                    ' database keeps its old number.
+                    If Not _Parameters.IsTest AndAlso Not _Parameters.CreateScript AndAlso Not _Parameters.CheckOnly Then
                         'Update Version-Info in DB1
                         sysDBInfo.SetDBVersion(appId, newShemaVersion.ToString)
                     End If
@@ -146,7 +146,7 @@ Module Main
 
                     If k.KeyChar = "L"c OrElse k.KeyChar = "l"c Then
                         If IO.File.Exists(_Parameters.LogFilePath) Then
-                            Process.Start(_Parameters.LogFilePath)
+                            OpenWithDefaultProgram(_Parameters.LogFilePath)
                         Else
                             Console.WriteLine("Log-File nicht gefunden")
                         End If
@@ -156,7 +156,7 @@ Module Main
                     If resCode <= 0 AndAlso Not _Parameters.CheckOnly Then
                         If k.KeyChar = "M"c OrElse k.KeyChar = "m"c Then
                             If IO.File.Exists(_Parameters.SqlScriptFilePath) Then
-                                Process.Start(_Parameters.SqlScriptFilePath)
+                                OpenWithDefaultProgram(_Parameters.SqlScriptFilePath)
                             Else
                                 Console.WriteLine("DBMigration-File nicht gefunden")
                             End If
@@ -449,7 +449,7 @@ Module Main
         ' usable file path.
         Dim pfad As String = IO.Path.Combine(IO.Path.GetDirectoryName(Uri.UnescapeDataString(New UriBuilder(Reflection.Assembly.GetExecutingAssembly().CodeBase).Path)), "ParameterDesc.rtf")
         If IO.File.Exists(pfad) Then
-            Process.Start(pfad)
+            OpenWithDefaultProgram(pfad)
         Else
             MessageBox.Show($"Die Datei ""{pfad}"" konnte nicht gefunden werden.", "DB-Migration Tool Hilfe", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If

@@ -21,4 +21,16 @@ Public Module Utilities
         End If
     End Function
 
+    ''' <summary>
+    ''' Öffnet eine Datei mit dem zugeordneten Programm: unter Windows über die Shell, sonst mit
+    ''' xdg-open.
+    ''' </summary>
+    Public Sub OpenWithDefaultProgram(ByVal path As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & path & """")
+        Else
+            Process.Start(path)
+        End If
+    End Sub
+
 End Module
