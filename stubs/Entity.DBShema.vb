@@ -9,14 +9,11 @@ Namespace Global.Entity.DBShema
     Public Class DBDefinitionFile
 
         Public Sub New(fileName As String)
-            Me.FileName = fileName
             Dim root As XElement = XDocument.Load(fileName).Root
             Product = CStr(root.Attribute("Product"))
             Versions = New DBVersions(root.Elements("Version").Select(Function(v) New DBVersion(Me, v)))
             Relations = New Relations(root.Elements("Relation").Select(Function(r) New Relation(r)))
         End Sub
-
-        Public ReadOnly Property FileName As String
 
         Public ReadOnly Property Product As String
 
@@ -94,10 +91,6 @@ Namespace Global.Entity.DBShema
                 Return _tables
             End Get
         End Property
-
-        Public Overrides Function ToString() As String
-            Return Number.ToString()
-        End Function
     End Class
 
     Public Class Tables
@@ -134,10 +127,6 @@ Namespace Global.Entity.DBShema
 
         Public Function GetColumn(name As String) As Column
             Return Columns.FirstOrDefault(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase))
-        End Function
-
-        Public Overrides Function ToString() As String
-            Return Name
         End Function
     End Class
 

@@ -55,7 +55,7 @@ Namespace Global.Ixtelix.Core
             _editing = False
         End Sub
 
-        Public Sub ClearErrors()
+        Private Sub ClearErrors()
             _errors.Clear()
             _error = Nothing
         End Sub

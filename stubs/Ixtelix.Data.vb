@@ -58,10 +58,7 @@ Namespace Global.Ixtelix.Data.Core
         Private ReadOnly _builder As New DbConnectionStringBuilder()
 
         Public Sub New(provider As ProviderName)
-            Me.Provider = provider
         End Sub
-
-        Public ReadOnly Property Provider As ProviderName
 
         Public Property ConnectionString As String
             Get

@@ -59,12 +59,6 @@ Namespace Global.Ixtelix.Data
             Return sb.ToString()
         End Function
 
-        Public ReadOnly Property Folder As String
-            Get
-                Return _folder
-            End Get
-        End Property
-
         Public ReadOnly Property BatchesFile As String
             Get
                 Return Path.Combine(_folder, "batches.sql")

@@ -19,6 +19,29 @@ Public Class DialogTests
     End Function
 
     <Fact>
+    Public Sub DialogShowsTheCommandLineOfEachEditAndStartOrCancelEndsIt()
+        Dim params As New Parameters
+        For Each button As String In {"cmdStart", "cmdCancel"}
+            Dim shownCommandLine As String = Nothing
+            Using dialog As New ParameterDialog With {.Parameters = params}
+                Dim timer As New Timer With {.Interval = 50}
+                AddHandler timer.Tick, Sub()
+                                           If Not dialog.Visible Then Return
+                                           timer.Stop()
+                                           params.SqlServer = "srv"
+                                           params.Database = "shop"
+                                           shownCommandLine = dialog.Controls.Find("txtCommandLine", True).Single().Text
+                                           CType(dialog.Controls.Find(button, True).Single(), Button).PerformClick()
+                                       End Sub
+                timer.Start()
+                Assert.Equal(If(button = "cmdStart", DialogResult.OK, DialogResult.Cancel), dialog.ShowDialog())
+                timer.Dispose()
+            End Using
+            Assert.Equal("/sqlsrv:srv /db:shop", shownCommandLine)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ConnectionDialogHandsBackTheChosenProviderAndConnectionString()
         Dim provider As ProviderName = ProviderName.ADO_ODBC
         Dim connStr As String = "Dsn=Alt"

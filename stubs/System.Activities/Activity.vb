@@ -148,12 +148,6 @@ Namespace Global.System.Activities
             Return CType(loc.Value, T)
         End Function
 
-        Public Function GetValue(Of T)(argument As OutArgument(Of T)) As T
-            Dim loc As Location = GetLocation(argument)
-            If loc Is Nothing Then Return Nothing
-            Return CType(loc.Value, T)
-        End Function
-
         Public Sub SetValue(Of T)(argument As OutArgument(Of T), value As T)
             Dim loc As Location = GetLocation(argument)
             If loc IsNot Nothing Then loc.Value = value
@@ -212,10 +206,6 @@ Namespace Global.System.Activities
     Public NotInheritable Class WorkflowInvoker
         Private Sub New()
         End Sub
-
-        Public Shared Function Invoke(workflow As Activity) As IDictionary(Of String, Object)
-            Return Invoke(workflow, New Dictionary(Of String, Object))
-        End Function
 
         ''' <summary>Runs the workflow with the inputs named by its arguments and returns its outputs.</summary>
         Public Shared Function Invoke(workflow As Activity, inputs As IDictionary(Of String, Object)) As IDictionary(Of String, Object)

@@ -9,9 +9,6 @@ Namespace Global.System.Activities.Expressions
     Public NotInheritable Class Literal(Of T)
         Inherits Activity(Of T)
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(value As T)
             Me.Value = value
         End Sub
@@ -42,9 +39,6 @@ Namespace Global.Microsoft.VisualBasic.Activities
     Public NotInheritable Class VisualBasicValue(Of TResult)
         Inherits Global.System.Activities.Activity(Of TResult)
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(expressionText As String)
             Me.ExpressionText = expressionText
         End Sub
@@ -64,9 +58,6 @@ Namespace Global.Microsoft.VisualBasic.Activities
 
     Public NotInheritable Class VisualBasicReference(Of TResult)
         Inherits Global.System.Activities.Activity(Of Global.System.Activities.Location(Of TResult))
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(expressionText As String)
             Me.ExpressionText = expressionText

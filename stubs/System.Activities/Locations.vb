@@ -82,7 +82,6 @@ Namespace Global.System.Activities
     Public Enum ArgumentDirection
         [In]
         Out
-        InOut
     End Enum
 
     ''' <summary>An argument of an activity built from XAML, as a location its body can see.</summary>
@@ -137,21 +136,6 @@ Namespace Global.System.Activities
     Public Class InArgument(Of T)
         Inherits InArgument
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(value As T)
-            Expression = New Expressions.Literal(Of T)(value)
-        End Sub
-
-        Public Sub New(expression As Activity(Of T))
-            Me.Expression = expression
-        End Sub
-
-        Public Shared Widening Operator CType(value As T) As InArgument(Of T)
-            Return New InArgument(Of T)(value)
-        End Operator
-
         Friend Overrides ReadOnly Property ArgumentType As Type
             Get
                 Return GetType(T)
@@ -167,13 +151,6 @@ Namespace Global.System.Activities
 
     Public Class OutArgument(Of T)
         Inherits OutArgument
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(expression As Activity(Of Location(Of T)))
-            Me.Expression = expression
-        End Sub
 
         Friend Overrides ReadOnly Property ArgumentType As Type
             Get
