@@ -508,13 +508,7 @@ Partial Public Class CheckDBShema
      System.ComponentModel.Browsable(false),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
     Public Function GetExpressionTreeForExpression(ByVal expressionId As Integer, ByVal locationReferences As System.Collections.Generic.IList(Of System.Activities.LocationReference)) As System.Linq.Expressions.Expression Implements System.Activities.XamlIntegration.ICompiledExpressionRoot.GetExpressionTreeForExpression
-        For Each contextType As System.Type In GetType(CheckDBShema).GetNestedTypes(System.Reflection.BindingFlags.NonPublic)
-            Dim getTree As System.Reflection.MethodInfo = contextType.GetMethod("__Expr" & expressionId & "GetTree", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.DeclaredOnly)
-            If (Not (getTree) Is Nothing) Then
-                Return CType(getTree.Invoke(System.Activator.CreateInstance(contextType, New Object() {locationReferences}), Nothing), System.Linq.Expressions.Expression)
-            End If
-        Next
-        Return Nothing
+        Return Utilities.GetCompiledExpressionTree(GetType(CheckDBShema), expressionId, locationReferences)
     End Function
 
     Partial Private Class CheckDBShema_TypedDataContext0

@@ -33,4 +33,18 @@ Public Module Utilities
         End If
     End Sub
 
+    ''' <summary>
+    ''' Liefert den Ausdrucksbaum eines kompilierten Ausdrucks aus dem Datenkontext der Klasse, der
+    ''' dessen __Expr...GetTree enthält.
+    ''' </summary>
+    Friend Function GetCompiledExpressionTree(ByVal compiledRoot As Type, ByVal expressionId As Integer, ByVal locationReferences As IList(Of System.Activities.LocationReference)) As System.Linq.Expressions.Expression
+        For Each contextType As Type In compiledRoot.GetNestedTypes(Reflection.BindingFlags.NonPublic)
+            Dim getTree As Reflection.MethodInfo = contextType.GetMethod("__Expr" & expressionId & "GetTree", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.DeclaredOnly)
+            If getTree IsNot Nothing Then
+                Return CType(getTree.Invoke(Activator.CreateInstance(contextType, New Object() {locationReferences}), Nothing), System.Linq.Expressions.Expression)
+            End If
+        Next
+        Return Nothing
+    End Function
+
 End Module

@@ -114,13 +114,7 @@ Partial Public Class WriteLineToLog
      System.ComponentModel.Browsable(false),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
     Public Function GetExpressionTreeForExpression(ByVal expressionId As Integer, ByVal locationReferences As System.Collections.Generic.IList(Of System.Activities.LocationReference)) As System.Linq.Expressions.Expression Implements System.Activities.XamlIntegration.ICompiledExpressionRoot.GetExpressionTreeForExpression
-        For Each contextType As System.Type In GetType(WriteLineToLog).GetNestedTypes(System.Reflection.BindingFlags.NonPublic)
-            Dim getTree As System.Reflection.MethodInfo = contextType.GetMethod("__Expr" & expressionId & "GetTree", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.DeclaredOnly)
-            If (Not (getTree) Is Nothing) Then
-                Return CType(getTree.Invoke(System.Activator.CreateInstance(contextType, New Object() {locationReferences}), Nothing), System.Linq.Expressions.Expression)
-            End If
-        Next
-        Return Nothing
+        Return Utilities.GetCompiledExpressionTree(GetType(WriteLineToLog), expressionId, locationReferences)
     End Function
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Activities", "4.0.0.0"),  _

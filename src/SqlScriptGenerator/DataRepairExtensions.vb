@@ -26,8 +26,8 @@ Namespace SqlScriptGenerator
             sb.AppendLine($"-- Reparatur der Relationen-Daten: {dbdf.Product}, Version {ver.Number}")
             sb.AppendLine($"-- Datenbank: {connHelper.Database}{connHelper.DatabaseFile} ({connHelper.Server})")
             For Each rel As Relation In dbdf.Relations
-                Dim child As Table = ver.Tables.FirstOrDefault(Function(t) String.Equals(t.Name, rel.ChildTable, StringComparison.OrdinalIgnoreCase))
-                If child Is Nothing OrElse Not ver.Tables.Any(Function(t) String.Equals(t.Name, rel.ParentTable, StringComparison.OrdinalIgnoreCase)) Then Continue For
+                Dim child As Table = ver.Tables.ItemByName(rel.ChildTable)
+                If child Is Nothing OrElse ver.Tables.ItemByName(rel.ParentTable) Is Nothing Then Continue For
                 Dim orphans As String = OrphanCondition(rel)
                 sb.AppendLine()
                 sb.AppendLine($"-- {rel.Name}: {rel.ChildTable}({String.Join(", ", rel.ChildColumns)}) -> {rel.ParentTable}({String.Join(", ", rel.ParentColumns)})")
@@ -35,7 +35,7 @@ Namespace SqlScriptGenerator
                     sb.AppendLine($"SELECT COUNT(*) AS [{rel.Name}] FROM {Quote(rel.ChildTable)} c WHERE {orphans}")
                     sb.AppendLine("GO")
                 End If
-                If rel.ChildColumns.All(Function(c) If(child.Columns.FirstOrDefault(Function(col) String.Equals(col.Name, c, StringComparison.OrdinalIgnoreCase))?.Nullable, True)) Then
+                If rel.ChildColumns.All(Function(c) If(child.GetColumn(c)?.Nullable, True)) Then
                     sb.AppendLine($"UPDATE c SET {String.Join(", ", rel.ChildColumns.Select(Function(col) $"c.{Quote(col)} = NULL"))} FROM {Quote(rel.ChildTable)} c WHERE {orphans}")
                 Else
                     sb.AppendLine($"DELETE c FROM {Quote(rel.ChildTable)} c WHERE {orphans}")

@@ -62,8 +62,6 @@ Namespace Global.System.Activities
     Public MustInherit Class ActivityWithResult
         Inherits Activity
 
-        Friend MustOverride ReadOnly Property ResultType As Type
-
         ''' <summary>Runs the activity as an expression and returns its result.</summary>
         Friend Overridable Function Evaluate(env As ExecutionScope) As Object
             Dim context As CodeActivityContext = BindArguments(env)
@@ -84,12 +82,6 @@ Namespace Global.System.Activities
         Inherits ActivityWithResult
 
         Public Property Result As OutArgument(Of TResult)
-
-        Friend Overrides ReadOnly Property ResultType As Type
-            Get
-                Return GetType(TResult)
-            End Get
-        End Property
 
         Friend Overrides Sub Run(env As ExecutionScope)
             Dim context As CodeActivityContext = BindArguments(env)

@@ -5,8 +5,6 @@ Imports System.Collections.ObjectModel
 Namespace Global.System.Activities
 
     Public MustInherit Class Location
-        Public MustOverride ReadOnly Property LocationType As Type
-
         Public Property Value As Object
             Get
                 Return ValueCore
@@ -23,12 +21,6 @@ Namespace Global.System.Activities
         Inherits Location
 
         Private _value As T
-
-        Public Overrides ReadOnly Property LocationType As Type
-            Get
-                Return GetType(T)
-            End Get
-        End Property
 
         Public Overridable Shadows Property Value As T
             Get
