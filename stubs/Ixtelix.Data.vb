@@ -4,7 +4,6 @@
 ' and SQL Anywhere can't run here.
 Imports System.Data.Common
 Imports System.Data.Odbc
-Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Runtime.CompilerServices
@@ -45,9 +44,8 @@ Namespace Global.Ixtelix.Data.Core
                     Return New SqlConnectionStringBuilder()
                 Case ProviderName.ODBC
                     Return New OdbcConnectionStringBuilder()
-                Case ProviderName.OLEDB
-                    Return New OleDbConnectionStringBuilder()
                 Case Else
+                    ' OLE DB too: Mono does not implement System.Data.OleDb.
                     Return New DbConnectionStringBuilder()
             End Select
         End Function

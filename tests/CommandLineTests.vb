@@ -15,4 +15,14 @@ Public Class CommandLineTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OleDbProviderWithServerAndDatabaseMigratesAndStoresTheNewestVersion()
+        Using run As New ProgramRun
+            Dim res = run.Start("Shop.dbdf", "/provider:oledb", "/sqlsrv:srv2", "/db:kasse", "/uid:sa", "/pwd:pw1", "/silent", "/log:" & run.FilePath("mig.log"))
+
+            Assert.Equal(0, res.ExitCode)
+            Assert.Equal("Shop=2", File.ReadAllText(Path.Combine(run.DataFolder, "srv2", "kasse", "versions.txt")).Trim())
+        End Using
+    End Sub
+
 End Class
