@@ -27,45 +27,48 @@ Friend Module AnywhereDBHelper
         Dim logFilePath As String = Path.Combine(Path.GetDirectoryName(dbInfo.DBFile), Path.GetFileNameWithoutExtension(dbInfo.DBFile) & ".log")
         If File.Exists(logFilePath) Then Return
 
-        ' The connection goes to the temporary empty database. The target file is named only
-        ' inside the ALTER DATABASE statements.
-        Using cmd As DbCommand = DbProviderExtensions.CreateDbCommand(ProviderName.ADO_ODBC, DbProviderExtensions.CreateDbConnection(ProviderName.ADO_ODBC, GetAnyTempDBConnectionStr()))
-            cmd.Connection.Open()
-            Dim sb As New StringBuilder()
+        Try
+            ' The connection goes to the temporary empty database. The target file is named only
+            ' inside the ALTER DATABASE statements.
+            Using conn As DbConnection = DbProviderExtensions.CreateDbConnection(ProviderName.ADO_ODBC, GetAnyTempDBConnectionStr()),
+                  cmd As DbCommand = DbProviderExtensions.CreateDbCommand(ProviderName.ADO_ODBC, conn)
+                cmd.Connection.Open()
+                Dim sb As New StringBuilder()
 
-            'Remove Logging
-            sb.Append("ALTER DATABASE '")
-            ' Backslashes and single quotes are doubled so the path survives as a string literal,
-            ' e.g. C:\db\o'k.db becomes 'C:\\db\\o''k.db'.
-            sb.AppendLine(dbInfo.DBFile.Replace("\", "\\").Replace("'", "''") & "'")
-            sb.Append("MODIFY LOG OFF")
+                'Remove Logging
+                sb.Append("ALTER DATABASE '")
+                ' Backslashes and single quotes are doubled so the path survives as a string literal,
+                ' e.g. C:\db\o'k.db becomes 'C:\\db\\o''k.db'.
+                sb.AppendLine(dbInfo.DBFile.Replace("\", "\\").Replace("'", "''") & "'")
+                sb.Append("MODIFY LOG OFF")
 
-            cmd.CommandText = sb.ToString()
-            cmd.ExecuteNonQuery()
+                cmd.CommandText = sb.ToString()
+                cmd.ExecuteNonQuery()
 
-            sb.Clear()
-            sb.Append("ALTER DATABASE '")
-            sb.AppendLine(dbInfo.DBFile.Replace("\", "\\").Replace("'", "''") & "'")
-            ' Logging is switched off first and then turned on again under the bare file name,
-            ' which matches the path checked above.
-            sb.Append("MODIFY TRANSACTION LOG ON ")
-            sb.Append("'" & Path.GetFileName(logFilePath).Replace("'", "''") & "'")
-            cmd.CommandText = sb.ToString()
-            cmd.ExecuteNonQuery()
+                sb.Clear()
+                sb.Append("ALTER DATABASE '")
+                sb.AppendLine(dbInfo.DBFile.Replace("\", "\\").Replace("'", "''") & "'")
+                ' Logging is switched off first and then turned on again under the bare file name,
+                ' which matches the path checked above.
+                sb.Append("MODIFY TRANSACTION LOG ON ")
+                sb.Append("'" & Path.GetFileName(logFilePath).Replace("'", "''") & "'")
+                cmd.CommandText = sb.ToString()
+                cmd.ExecuteNonQuery()
 
-            cmd.Connection.Close()
-        End Using
+                cmd.Connection.Close()
+            End Using
+        Finally
+            ' Cleanup runs after the Using block has closed the connection, also when it failed.
+            ' The read-only flag is cleared so File.Delete does not fail on the copied file.
+            OdbcDataSources.DeleteOdbcDsn(dsnName, tmpDriverName)
+            If Not String.IsNullOrWhiteSpace(tmpDBFilePath) Then
+                If File.Exists(tmpDBFilePath) Then
+                    File.SetAttributes(tmpDBFilePath, FileAttributes.Normal)
+                End If
 
-        ' Cleanup runs after the Using block has closed the connection. The read-only flag is
-        ' cleared so File.Delete does not fail on the copied file.
-        OdbcDataSources.DeleteOdbcDsn(dsnName, tmpDriverName)
-        If Not String.IsNullOrWhiteSpace(tmpDBFilePath) Then
-            If File.Exists(tmpDBFilePath) Then
-                File.SetAttributes(tmpDBFilePath, FileAttributes.Normal)
+                File.Delete(tmpDBFilePath)
             End If
-
-            File.Delete(tmpDBFilePath)
-        End If
+        End Try
     End Sub
 
     ''' <summary>

@@ -329,7 +329,8 @@ Module Main
                 ' sign, not just at its start. The order of these checks therefore decides which
                 ' key claims an argument whose value contains another key's text. Substring
                 ' assumes the key starts right after the sign: "-db:Sales" gives Substring(4) =
-                ' "Sales".
+                ' "Sales". /trust counts only right after the sign, so a connection string's
+                ' Trusted_Connection stays with /conn:.
                 If argument.IndexOf("sqlsrv:", 1, StringComparison.OrdinalIgnoreCase) > -1 Then
                     _Parameters.SqlServer = argument.Substring("sqlsrv:".Length + 1)
                 ElseIf argument.IndexOf("db:", 1, StringComparison.OrdinalIgnoreCase) > -1 Then
@@ -338,7 +339,7 @@ Module Main
                     _Parameters.UserName = argument.Substring("uid:".Length + 1)
                 ElseIf argument.IndexOf("pwd:", 1, StringComparison.OrdinalIgnoreCase) > -1 Then
                     _Parameters.Password = argument.Substring("pwd:".Length + 1)
-                ElseIf argument.IndexOf("trust", 1, StringComparison.OrdinalIgnoreCase) > -1 Then
+                ElseIf argument.IndexOf("trust", 1, StringComparison.OrdinalIgnoreCase) = 1 Then
                     _Parameters.Trusted = True
                 ElseIf argument.IndexOf("conn:", 1, StringComparison.OrdinalIgnoreCase) > -1 Then
                     _Parameters.ConnectionString = argument.Substring("conn:".Length + 1)

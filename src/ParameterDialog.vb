@@ -249,14 +249,17 @@ Public Class ParameterDialog
                     My.Settings.LastSqlScriptDir = Path.GetDirectoryName(.FileName)
                     My.Settings.Save()
                     ' The generator runs on the UI thread, so the wait cursor is shown for the
-                    ' whole call and reset afterwards.
+                    ' whole call and reset afterwards, also when it fails.
                     Application.UseWaitCursor = True
                     Me.Cursor = Cursors.WaitCursor
-                    SqlScriptGenerator.DataRepairExtensions.CreateRepairForeignKeyDataScript(
-                        New DBDefinitionFile(Me.txtDBShemaFilePath.Text), .FileName, 0,
-                        Me.Parameters.ProviderName, Me.Parameters.GetConnectionString(), Me.chkWithCheckStmnt.Checked)
-                    Me.Cursor = Me.DefaultCursor
-                    Application.UseWaitCursor = False
+                    Try
+                        SqlScriptGenerator.DataRepairExtensions.CreateRepairForeignKeyDataScript(
+                            New DBDefinitionFile(Me.txtDBShemaFilePath.Text), .FileName, 0,
+                            Me.Parameters.ProviderName, Me.Parameters.GetConnectionString(), Me.chkWithCheckStmnt.Checked)
+                    Finally
+                        Me.Cursor = Me.DefaultCursor
+                        Application.UseWaitCursor = False
+                    End Try
                     MessageBox.Show("SQL-Relation-Data-Repair-File erfolgreich erstellt.", "Script gespeichert", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End With

@@ -403,8 +403,9 @@ Public Class Parameters
     Public ReadOnly Property DBInfo As DatabaseInfo
         Get
             ' Nothing is returned without caching while the provider is unknown or no
-            ' connection string can be built, so a later read tries again.
-            If _dbInfo Is Nothing Then
+            ' connection string can be built, so a later read tries again. A changed provider
+            ' or connection string makes a new one.
+            If _dbInfo Is Nothing OrElse _dbInfo.ProviderName <> Me.ProviderName OrElse _dbInfo.ConnectionString <> GetConnectionString() Then
                 If Me.ProviderName = Nothing Then
                     Return Nothing
                 Else
@@ -533,6 +534,8 @@ Public Class Parameters
     Public Function TestConnection() As Boolean
         'Ergebnis
         Dim result As Boolean = True
+        _errText = Nothing
+        MyBase.SetError(Nothing)
         'Die Verbindung zur DB testen
         Try
             Dim cs As String = GetConnectionString()
@@ -623,6 +626,7 @@ Public Class Parameters
                     ' DSN, so a missing database name is only flagged when there is no DSN.
                     If String.IsNullOrWhiteSpace(connHelper.DSN) Then
                         If String.IsNullOrWhiteSpace(connHelper.Database) = True Then
+                            result = False
                             Me.SetColumnError("Es muss einen Datenbanknamen angegeben werden.", NameOf(ConnectionString))
                         End If
                     End If
@@ -703,12 +707,16 @@ Public Class Parameters
         If String.IsNullOrWhiteSpace(Me.SqlServer) = False Then
             If sb.Length > 0 Then sb.Append(" "c)
             sb.Append("/sqlsrv:")
+            sb.Append(""""c)
             sb.Append(Me.SqlServer)
+            sb.Append(""""c)
         End If
         If String.IsNullOrWhiteSpace(Me.Database) = False Then
             If sb.Length > 0 Then sb.Append(" "c)
             sb.Append("/db:")
+            sb.Append(""""c)
             sb.Append(Me.Database)
+            sb.Append(""""c)
         End If
         ' User name and password are written only without /trust, and the password appears
         ' here in plain text.
@@ -716,12 +724,16 @@ Public Class Parameters
             If String.IsNullOrWhiteSpace(Me.UserName) = False Then
                 If sb.Length > 0 Then sb.Append(" "c)
                 sb.Append("/uid:")
+                sb.Append(""""c)
                 sb.Append(Me.UserName)
+                sb.Append(""""c)
             End If
             If String.IsNullOrWhiteSpace(Me.Password) = False Then
                 If sb.Length > 0 Then sb.Append(" "c)
                 sb.Append("/pwd:")
+                sb.Append(""""c)
                 sb.Append(Me.Password)
+                sb.Append(""""c)
             End If
         Else
             If sb.Length > 0 Then sb.Append(" "c)

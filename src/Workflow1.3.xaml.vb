@@ -950,12 +950,12 @@ Partial Public Class Workflow1
             expressionId = 145
             Return true
         End If
-        ' TotalMinutes keeps its fraction and N0 rounds it, while Seconds and Milliseconds are the
+        ' The whole minutes of TotalMinutes, while Seconds and Milliseconds are the
         ' remaining components. For example, 75 min 20.25 s gives "75min 20s 250ms". Hours are not
         ' split out, and N0 adds the culture's group separator, so 1500 minutes prints as "1,500"
         ' in en-US.
         If ((isReference = false)  _
-                    AndAlso (expressionText = """Dauer: "" + RepDuration.TotalMinutes.ToString(""N0"") + ""min "" + RepDuration.Seconds.ToStrin"& _ 
+                    AndAlso (expressionText = """Dauer: "" + Math.Floor(RepDuration.TotalMinutes).ToString(""N0"") + ""min "" + RepDuration.Seconds.ToStrin"& _ 
                     "g(""N0"") + ""s "" + RepDuration.Milliseconds.ToString(""N0"") + ""ms""")  _
                     AndAlso Workflow1_TypedDataContext14_ForReadOnly.Validate(locations, true, 0)) Then
             expressionId = 146
@@ -1137,10 +1137,10 @@ Partial Public Class Workflow1
             expressionId = 175
             Return true
         End If
-        ' Same layout as the repair duration at id 146: rounded total minutes, then the seconds
+        ' Same layout as the repair duration at id 146: whole total minutes, then the seconds
         ' and milliseconds components.
         If ((isReference = false)  _
-                    AndAlso (expressionText = """Dauer: "" + duration.TotalMinutes.ToString(""N0"") + ""min "" + duration.Seconds.ToString(""N0"""& _ 
+                    AndAlso (expressionText = """Dauer: "" + Math.Floor(duration.TotalMinutes).ToString(""N0"") + ""min "" + duration.Seconds.ToString(""N0"""& _ 
                     ") + ""s "" + duration.Milliseconds.ToString(""N0"") + ""ms""")  _
                     AndAlso Workflow1_TypedDataContext2_ForReadOnly.Validate(locations, true, 0)) Then
             expressionId = 176

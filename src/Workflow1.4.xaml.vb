@@ -544,16 +544,16 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr176GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() (("Dauer: "& duration.TotalMinutes.ToString("N0")& "min ")& duration.Seconds.ToString("N0")& "s ")& duration.Milliseconds.ToString("N0")& "ms",Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr = DirectCast(Function() (("Dauer: "& Math.Floor(duration.TotalMinutes).ToString("N0")& "min ")& duration.Seconds.ToString("N0")& "s ")& duration.Milliseconds.ToString("N0")& "ms",Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
             Return RewriteExpressionTree(expr)
         End Function
         
         <Global.System.Diagnostics.DebuggerHidden()>  _
         Public Function __Expr176Get() As String
-            ' TotalMinutes is fractional and "N0" rounds it, while Seconds and Milliseconds are
-            ' only the remainder parts. For example, 90 seconds give "Dauer: 2min 30s 0ms". From
+            ' The whole minutes of TotalMinutes, while Seconds and Milliseconds are only the
+            ' remainder parts. For example, 90 seconds give "Dauer: 1min 30s 0ms". From
             ' 1,000 minutes on, "N0" also inserts the culture's group separator.
-            Return ((("Dauer: "& duration.TotalMinutes.ToString("N0")& "min ")& duration.Seconds.ToString("N0")& "s ")& duration.Milliseconds.ToString("N0")& "ms")
+            Return ((("Dauer: "& Math.Floor(duration.TotalMinutes).ToString("N0")& "min ")& duration.Seconds.ToString("N0")& "s ")& duration.Milliseconds.ToString("N0")& "ms")
         End Function
         
         Public Function ValueType___Expr176Get() As String

@@ -933,13 +933,13 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr146GetTree() As System.Linq.Expressions.Expression
-            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() ((((("Dauer: " + Me.RepDuration.TotalMinutes.ToString("N0")) + "min ") + Me.RepDuration.Seconds.ToString("N0")) + "s ") + Me.RepDuration.Milliseconds.ToString("N0")) + "ms"
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() ((((("Dauer: " + Math.Floor(Me.RepDuration.TotalMinutes).ToString("N0")) + "min ") + Me.RepDuration.Seconds.ToString("N0")) + "s ") + Me.RepDuration.Milliseconds.ToString("N0")) + "ms"
             Return RewriteExpressionTree(expressionTree)
         End Function
 
         <System.Diagnostics.DebuggerHidden()>  _
         Public Function __Expr146Get() As String
-            Return ((((("Dauer: " + Me.RepDuration.TotalMinutes.ToString("N0")) + "min ") + Me.RepDuration.Seconds.ToString("N0")) + "s ") + Me.RepDuration.Milliseconds.ToString("N0")) + "ms"
+            Return ((((("Dauer: " + Math.Floor(Me.RepDuration.TotalMinutes).ToString("N0")) + "min ") + Me.RepDuration.Seconds.ToString("N0")) + "s ") + Me.RepDuration.Milliseconds.ToString("N0")) + "ms"
         End Function
 
         Public Function ValueType___Expr146Get() As String

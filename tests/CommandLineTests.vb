@@ -25,4 +25,14 @@ Public Class CommandLineTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ConnectionStringWithTrustedConnectionIsTakenAsConnectionString()
+        Using run As New ProgramRun
+            Dim res = run.Start("Shop.dbdf", "/provider:sql", "/conn:Data Source=srv;Initial Catalog=shop;Trusted_Connection=yes", "/silent", "/log:" & run.FilePath("mig.log"))
+
+            Assert.Equal(0, res.ExitCode)
+            Assert.Equal("Shop=2", run.StoredVersion)
+        End Using
+    End Sub
+
 End Class

@@ -37,7 +37,7 @@ Public Class DialogTests
                 Assert.Equal(If(button = "cmdStart", DialogResult.OK, DialogResult.Cancel), dialog.ShowDialog())
                 timer.Dispose()
             End Using
-            Assert.Equal("/sqlsrv:srv /db:shop", shownCommandLine)
+            Assert.Equal("/sqlsrv:""srv"" /db:""shop""", shownCommandLine)
         Next
     End Sub
 
@@ -73,10 +73,10 @@ Public Class DialogTests
     Public Sub BatchFileLineStartsTheProgramWithTheDialogsSwitches()
         Dim params As New Parameters With {.DBShemaFilePath = "Shop.dbdf", .Provider = "sql", .SqlServer = "srv", .Database = "shop", .UserName = "sa", .Password = "geheim", .LogFilePath = "C:\Logs", .CmdTimeout = 600, .Silent = True}
         Dim exe As String = New Uri(GetType(Parameters).Assembly.CodeBase).LocalPath
-        Assert.Equal($"""{exe}"" ""Shop.dbdf"" /sqlsrv:srv /db:shop /uid:sa /pwd:geheim /provider:sql /log:""C:\Logs"" /timeout:600 /silent", params.CreateCommandLine(True))
+        Assert.Equal($"""{exe}"" ""Shop.dbdf"" /sqlsrv:""srv"" /db:""shop"" /uid:""sa"" /pwd:""geheim"" /provider:sql /log:""C:\Logs"" /timeout:600 /silent", params.CreateCommandLine(True))
         params.Trusted = True
         params.SqlScriptFilePath = "mig.sql"
-        Assert.Equal("""Shop.dbdf"" /sqlsrv:srv /db:shop /trust /provider:sql /log:""C:\Logs"" /timeout:600 /silent", params.CommandLine)
+        Assert.Equal("""Shop.dbdf"" /sqlsrv:""srv"" /db:""shop"" /trust /provider:sql /log:""C:\Logs"" /timeout:600 /silent", params.CommandLine)
     End Sub
 
     <Fact>
