@@ -950,8 +950,8 @@ Partial Public Class Workflow1
             expressionId = 145
             Return true
         End If
-        ' The whole minutes of TotalMinutes, while Seconds and Milliseconds are the
-        ' remaining components. For example, 75 min 20.25 s gives "75min 20s 250ms". Hours are not
+        ' Math.Floor keeps the whole minutes of TotalMinutes, while Seconds and Milliseconds are
+        ' the remaining components. For example, 75 min 20.25 s gives "75min 20s 250ms". Hours are not
         ' split out, and N0 adds the culture's group separator, so 1500 minutes prints as "1,500"
         ' in en-US.
         If ((isReference = false)  _

@@ -550,8 +550,8 @@ Partial Public Class Workflow1
         
         <Global.System.Diagnostics.DebuggerHidden()>  _
         Public Function __Expr176Get() As String
-            ' The whole minutes of TotalMinutes, while Seconds and Milliseconds are only the
-            ' remainder parts. For example, 90 seconds give "Dauer: 1min 30s 0ms". From
+            ' Math.Floor keeps the whole minutes of TotalMinutes, while Seconds and Milliseconds
+            ' are only the remainder parts. For example, 90 seconds give "Dauer: 1min 30s 0ms". From
             ' 1,000 minutes on, "N0" also inserts the culture's group separator.
             Return ((("Dauer: "& Math.Floor(duration.TotalMinutes).ToString("N0")& "min ")& duration.Seconds.ToString("N0")& "s ")& duration.Milliseconds.ToString("N0")& "ms")
         End Function
