@@ -64,19 +64,19 @@ Public Module ConnDlgHelper
         Using dialog As New Microsoft.Data.ConnectionUI.DataConnectionDialog()
             Microsoft.Data.ConnectionUI.DataSource.AddStandardDataSources(dialog)
 
-            Dim dataSectionObj As Microsoft.Data.ConnectionUI.DataSource
+            Dim dataSourceObj As Microsoft.Data.ConnectionUI.DataSource
             Dim dataSourceName As String = selectedDataSourceName
-            dataSectionObj = dialog.DataSources.Where(Function(itm) String.Equals(itm.Name, dataSourceName, StringComparison.CurrentCultureIgnoreCase)).FirstOrDefault()
-            If dataSectionObj IsNot Nothing Then
-                dialog.SelectedDataSource = dataSectionObj
+            dataSourceObj = dialog.DataSources.Where(Function(itm) String.Equals(itm.Name, dataSourceName, StringComparison.CurrentCultureIgnoreCase)).FirstOrDefault()
+            If dataSourceObj IsNot Nothing Then
+                dialog.SelectedDataSource = dataSourceObj
 
                 Dim providerObj As Microsoft.Data.ConnectionUI.DataProvider
                 Dim providerName As String = selectedProviderName
-                providerObj = dataSectionObj.Providers.Where(Function(itm) String.Equals(itm.Name, providerName, StringComparison.CurrentCultureIgnoreCase)).FirstOrDefault()
+                providerObj = dataSourceObj.Providers.Where(Function(itm) String.Equals(itm.Name, providerName, StringComparison.CurrentCultureIgnoreCase)).FirstOrDefault()
                 If providerObj IsNot Nothing Then
                     dialog.SelectedDataProvider = providerObj
                 Else
-                    dialog.SelectedDataProvider = dataSectionObj.DefaultProvider
+                    dialog.SelectedDataProvider = dataSourceObj.DefaultProvider
                 End If
 
                 dialog.ConnectionString = outConnectionString

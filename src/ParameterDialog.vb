@@ -23,7 +23,7 @@ Public Class ParameterDialog
             ' and a Nothing assignment leave there, the getter returns Nothing instead of the Type
             ' object.
             If Me.ParametersBindingSource.DataSource Is Nothing OrElse
-               Not TypeOf (Me.ParametersBindingSource.DataSource) Is Parameters Then
+               TypeOf Me.ParametersBindingSource.DataSource IsNot Parameters Then
                 Return Nothing
             End If
             Return Me.ParametersBindingSource.DataSource
@@ -57,22 +57,22 @@ Public Class ParameterDialog
     End Sub
 
     Private Sub cmdSelectShemaFile_Click(sender As Object, e As EventArgs) Handles cmdSelectShemaFile.Click
-        Using sfd As OpenFileDialog = New OpenFileDialog()
-            Dim sc As String = My.Settings.LastShemaFile
-            Dim fn As String = ""
+        Using ofd As OpenFileDialog = New OpenFileDialog()
+            Dim initialDir As String = My.Settings.LastShemaFile
+            Dim fileName As String = ""
             ' The dialog falls back to My Documents when no path is remembered or its folder no
             ' longer exists. Otherwise it opens in that folder with the last file name
             ' preselected.
-            If String.IsNullOrWhiteSpace(sc) OrElse Not Directory.Exists(Path.GetDirectoryName(sc)) Then
-                sc = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+            If String.IsNullOrWhiteSpace(initialDir) OrElse Not Directory.Exists(Path.GetDirectoryName(initialDir)) Then
+                initialDir = My.Computer.FileSystem.SpecialDirectories.MyDocuments
             Else
-                fn = Path.GetFileName(sc)
-                sc = Path.GetDirectoryName(sc)
+                fileName = Path.GetFileName(initialDir)
+                initialDir = Path.GetDirectoryName(initialDir)
             End If
-            With sfd
+            With ofd
                 .Title = "Schemafile wählen"
-                .InitialDirectory = sc
-                .FileName = fn
+                .InitialDirectory = initialDir
+                .FileName = fileName
                 .Filter = "DB-Shema File (*.dbdf)|*.dbdf"
                 If .ShowDialog(Me) = DialogResult.OK Then
                     ' The choice is saved to the settings before the text box is set. The
@@ -86,17 +86,17 @@ Public Class ParameterDialog
     End Sub
 
     Private Sub cmdSelectConnStr_Click(sender As Object, e As EventArgs) Handles cmdSelectConnStr.Click
-        Dim pvn As ProviderName = My.Settings.Provider
+        Dim provider As ProviderName = My.Settings.Provider
         Dim connStr = Me.txtConnectionString.Text
         ' An empty text box starts the connection dialog from the last saved connection string.
         If String.IsNullOrWhiteSpace(connStr) Then
             connStr = My.Settings.ConnectionString
         End If
         ' Provider, connection string and settings are changed only when the helper returns True.
-        If ConnDlgHelper.TryGetDataConnectionStringFromUser(pvn, connStr) Then
-            Me.txtProvider.Text = pvn.ToString()
+        If ConnDlgHelper.TryGetDataConnectionStringFromUser(provider, connStr) Then
+            Me.txtProvider.Text = provider.ToString()
             Me.txtConnectionString.Text = connStr
-            My.Settings.Provider = pvn
+            My.Settings.Provider = provider
             My.Settings.ConnectionString = connStr
             My.Settings.Save()
         End If
@@ -115,18 +115,18 @@ Public Class ParameterDialog
 
     Private Sub cmdSaveSqlScriptAs_Click(sender As Object, e As EventArgs) Handles cmdSaveSqlScriptAs.Click
         Using sfd As SaveFileDialog = New SaveFileDialog()
-            Dim sc As String = My.Settings.LastSqlFile
-            Dim fn As String = ""
-            If String.IsNullOrWhiteSpace(sc) OrElse Not Directory.Exists(Path.GetDirectoryName(sc)) Then
-                sc = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+            Dim initialDir As String = My.Settings.LastSqlFile
+            Dim fileName As String = ""
+            If String.IsNullOrWhiteSpace(initialDir) OrElse Not Directory.Exists(Path.GetDirectoryName(initialDir)) Then
+                initialDir = My.Computer.FileSystem.SpecialDirectories.MyDocuments
             Else
-                fn = Path.GetFileName(sc)
-                sc = Path.GetDirectoryName(sc)
+                fileName = Path.GetFileName(initialDir)
+                initialDir = Path.GetDirectoryName(initialDir)
             End If
             With sfd
                 .Title = "SQL-Script speichern unter"
-                .InitialDirectory = sc
-                .FileName = fn
+                .InitialDirectory = initialDir
+                .FileName = fileName
                 .Filter = "SQL File (*.sql)|*.sql"
                 If .ShowDialog(Me) = DialogResult.OK Then
                     My.Settings.LastSqlFile = .FileName
@@ -139,18 +139,18 @@ Public Class ParameterDialog
 
     Private Sub cmdSelectLogFile_Click(sender As Object, e As EventArgs) Handles cmdSelectLogFile.Click
         Using sfd As SaveFileDialog = New SaveFileDialog()
-            Dim sc As String = My.Settings.LastLogfile
-            Dim fn As String = ""
-            If String.IsNullOrWhiteSpace(sc) OrElse Not Directory.Exists(Path.GetDirectoryName(sc)) Then
-                sc = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+            Dim initialDir As String = My.Settings.LastLogfile
+            Dim fileName As String = ""
+            If String.IsNullOrWhiteSpace(initialDir) OrElse Not Directory.Exists(Path.GetDirectoryName(initialDir)) Then
+                initialDir = My.Computer.FileSystem.SpecialDirectories.MyDocuments
             Else
-                fn = Path.GetFileName(sc)
-                sc = Path.GetDirectoryName(sc)
+                fileName = Path.GetFileName(initialDir)
+                initialDir = Path.GetDirectoryName(initialDir)
             End If
             With sfd
                 .Title = "Log-File speichern unter"
-                .InitialDirectory = sc
-                .FileName = fn
+                .InitialDirectory = initialDir
+                .FileName = fileName
                 .Filter = "Log File (*.log)|*.log"
                 If .ShowDialog(Me) = DialogResult.OK Then
                     My.Settings.LastLogfile = .FileName
@@ -167,18 +167,18 @@ Public Class ParameterDialog
 
     Private Sub cmdSaveAsBatch_Click(sender As Object, e As EventArgs) Handles cmdSaveAsBatch.Click
         Using sfd As SaveFileDialog = New SaveFileDialog()
-            Dim sc As String = My.Settings.LastBatchFile
-            Dim fn As String = ""
-            If String.IsNullOrWhiteSpace(sc) OrElse Not Directory.Exists(Path.GetDirectoryName(sc)) Then
-                sc = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+            Dim initialDir As String = My.Settings.LastBatchFile
+            Dim fileName As String = ""
+            If String.IsNullOrWhiteSpace(initialDir) OrElse Not Directory.Exists(Path.GetDirectoryName(initialDir)) Then
+                initialDir = My.Computer.FileSystem.SpecialDirectories.MyDocuments
             Else
-                fn = Path.GetFileName(sc)
-                sc = Path.GetDirectoryName(sc)
+                fileName = Path.GetFileName(initialDir)
+                initialDir = Path.GetDirectoryName(initialDir)
             End If
             With sfd
                 .Title = "Batch-File speichern unter"
-                .InitialDirectory = sc
-                .FileName = fn
+                .InitialDirectory = initialDir
+                .FileName = fileName
                 .Filter = "Batch file (*.bat)|*.bat"
                 If .ShowDialog(Me) = DialogResult.OK Then
                     My.Settings.LastBatchFile = .FileName
@@ -229,21 +229,20 @@ Public Class ParameterDialog
             Return
         End If
         Using sfd As SaveFileDialog = New SaveFileDialog()
-            Dim sc As String = My.Settings.LastSqlScriptDir
-            Dim fn As String = ""
+            Dim initialDir As String = My.Settings.LastSqlScriptDir
+            Dim fileName As String = ""
             ' Only the directory is remembered here, not the file, so the suggested name is always
             ' DBRelationDataRepair.sql.
-            If String.IsNullOrWhiteSpace(sc) OrElse Not Directory.Exists(sc) Then
-                sc = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-                fn = "DBRelationDataRepair.sql"
+            If String.IsNullOrWhiteSpace(initialDir) OrElse Not Directory.Exists(initialDir) Then
+                initialDir = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+                fileName = "DBRelationDataRepair.sql"
             Else
-                sc = sc
-                fn = "DBRelationDataRepair.sql"
+                fileName = "DBRelationDataRepair.sql"
             End If
             With sfd
                 .Title = "SQL-Script-File speichern unter"
-                .InitialDirectory = sc
-                .FileName = fn
+                .InitialDirectory = initialDir
+                .FileName = fileName
                 .Filter = "SQL Files (*.sql)|*.sql"
                 If .ShowDialog(Me) = DialogResult.OK Then
                     My.Settings.LastSqlScriptDir = Path.GetDirectoryName(.FileName)

@@ -63,15 +63,15 @@ Friend Module Win32
     End Sub
 
     Private Sub InvalidateOutAndError()
-        Dim type As Type = GetType(Console)
+        Dim consoleType As Type = GetType(Console)
         ' Relies on private members of System.Console. If a field or method is not found,
         ' GetField or GetMethod returns Nothing and the following call throws.
-        Dim _out As Reflection.FieldInfo = type.GetField("_out", Reflection.BindingFlags.[Static] Or Reflection.BindingFlags.NonPublic)
-        Dim _error As Reflection.FieldInfo = type.GetField("_error", Reflection.BindingFlags.[Static] Or Reflection.BindingFlags.NonPublic)
-        Dim initializeStdOutError As Reflection.MethodInfo = type.GetMethod("InitializeStdOutError", Reflection.BindingFlags.[Static] Or Reflection.BindingFlags.NonPublic)
+        Dim outField As Reflection.FieldInfo = consoleType.GetField("_out", Reflection.BindingFlags.[Static] Or Reflection.BindingFlags.NonPublic)
+        Dim errorField As Reflection.FieldInfo = consoleType.GetField("_error", Reflection.BindingFlags.[Static] Or Reflection.BindingFlags.NonPublic)
+        Dim initializeStdOutError As Reflection.MethodInfo = consoleType.GetMethod("InitializeStdOutError", Reflection.BindingFlags.[Static] Or Reflection.BindingFlags.NonPublic)
         'set initial null value, this does not throw exception, because of the next call
-        _out.SetValue(Nothing, Nothing)
-        _error.SetValue(Nothing, Nothing)
+        outField.SetValue(Nothing, Nothing)
+        errorField.SetValue(Nothing, Nothing)
         'Initializes them directly. When we use just Console.WriteLine
         'this two fields are set too via EnsureInitialized, but we redirecting output before this
         'so they need to be initialized here
