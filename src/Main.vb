@@ -44,9 +44,9 @@ Module Main
             Else
                 'Bei manuellem Start der Anwendung --> nachfrage ob die MigrationsDB erstellt werden soll.
                 If _Parameters Is Nothing Then _Parameters = New Parameters
-                Using loginForm As New ParameterDialog
-                    loginForm.Parameters = _Parameters
-                    If loginForm.ShowDialog = DialogResult.Cancel Then Return -1
+                Using dialog As New ParameterDialog
+                    dialog.Parameters = _Parameters
+                    If dialog.ShowDialog = DialogResult.Cancel Then Return -1
                 End Using
                 isManualStart = True
             End If
@@ -289,12 +289,12 @@ Module Main
         End If
     End Function
 
-    Private Function CreateMsg(sysDBinfo As SysDBInfo, oldDBVersion As Integer, shemaVersion As Integer) As String
+    Private Function CreateMsg(dbInfo As SysDBInfo, oldDBVersion As Integer, shemaVersion As Integer) As String
         ' DB1 databases are identified by their file; all others by their server name.
-        If sysDBinfo.DBAppType = DBAppType.DB1 Then
-            Return String.Format(My.Resources.MsgDBMigRequired, New Object() {oldDBVersion, shemaVersion, sysDBinfo.DBName, sysDBinfo.DBFile})
+        If dbInfo.DBAppType = DBAppType.DB1 Then
+            Return String.Format(My.Resources.MsgDBMigRequired, oldDBVersion, shemaVersion, dbInfo.DBName, dbInfo.DBFile)
         Else
-            Return String.Format(My.Resources.MsgDBMigRequired, New Object() {oldDBVersion, shemaVersion, sysDBinfo.DBName, sysDBinfo.DBServerName})
+            Return String.Format(My.Resources.MsgDBMigRequired, oldDBVersion, shemaVersion, dbInfo.DBName, dbInfo.DBServerName)
         End If
     End Function
 
@@ -313,9 +313,6 @@ Module Main
         _Parameters = New Parameters
 
         _Parameters.EndEdit()
-
-        If _Parameters.HasErrors Then
-        End If
 
         If args Is Nothing Then Return False
         If args.Length = 0 Then Return False
@@ -379,7 +376,7 @@ Module Main
                     ElseIf String.Equals(ext, ".mga", StringComparison.CurrentCultureIgnoreCase) Then
                         _ParameterErrorMsg = "Angeben einer Parameter-Datei wurde noch nicht implementiert!"
                     Else
-                        _ParameterErrorMsg = $"Der angegebene Pfad ""{argument}"" hat eine falsche Dateiendung. Gültige Dateiendungen sind ""{".dbdf"}"" oder "".mga""."
+                        _ParameterErrorMsg = $"Der angegebene Pfad ""{argument}"" hat eine falsche Dateiendung. Gültige Dateiendungen sind "".dbdf"" oder "".mga""."
                     End If
                 Else
                     _ParameterErrorMsg = $"Der angegebene Pfad ""{argument}"" wurde nicht gefunden."

@@ -11,11 +11,11 @@ Imports Ixtelix.Data.Info
 Public Class Parameters
     Inherits EditableObject
 
-    Private _errText As String
     ''' <summary>
     ''' Holds the last connection-test failure message; ErrText adds the base object's Error to
     ''' it.
     ''' </summary>
+    Private _errText As String
     Private _dbInfo As DatabaseInfo
 
     ''' <summary>
@@ -357,11 +357,11 @@ Public Class Parameters
         Get
             Dim provName As ProviderName
             ' Matches enum member names ignoring case. On an empty or unknown Provider the
-            ' enum's default value is returned, which callers test with = Nothing.
+            ' enum's None is returned.
             If [Enum].TryParse(Me.Provider, True, provName) Then
                 Return provName
             Else
-                Return Nothing
+                Return ProviderName.None
             End If
         End Get
     End Property
@@ -406,7 +406,7 @@ Public Class Parameters
             ' connection string can be built, so a later read tries again. A changed provider
             ' or connection string makes a new one.
             If _dbInfo Is Nothing OrElse _dbInfo.ProviderName <> Me.ProviderName OrElse _dbInfo.ConnectionString <> GetConnectionString() Then
-                If Me.ProviderName = Nothing Then
+                If Me.ProviderName = ProviderName.None Then
                     Return Nothing
                 Else
                     If String.IsNullOrWhiteSpace(Me.GetConnectionString) Then
@@ -481,14 +481,14 @@ Public Class Parameters
     ''' Ausgabe der Einstellungen im Logfile
     ''' </summary>
     Public Function GetLogText() As String
-        Dim LogText As New StringBuilder
+        Dim sb As New StringBuilder
         ' Every property of the type is visited; non-browsable ones, CreateScript and
         ' CommandLine are skipped. CommandLine is left out because it contains the password
         ' unmasked.
-        Dim Collection As PropertyDescriptorCollection = TypeDescriptor.GetProperties(GetType(Parameters))
-        LogText.AppendLine("Folgende Parameter-Einstellungen wurden verwendet:")
-        LogText.Append(StrDup(80, "-"c))
-        For Each p As PropertyDescriptor In Collection
+        Dim properties As PropertyDescriptorCollection = TypeDescriptor.GetProperties(GetType(Parameters))
+        sb.AppendLine("Folgende Parameter-Einstellungen wurden verwendet:")
+        sb.Append(StrDup(80, "-"c))
+        For Each p As PropertyDescriptor In properties
             If String.Equals(p.Name, NameOf(OldDBVerNr), StringComparison.InvariantCultureIgnoreCase) = True Then
                 Continue For
             End If
@@ -502,29 +502,29 @@ Public Class Parameters
             End If
             ' The header ends with dashes and no line break, so this check starts every entry
             ' on its own line.
-            If LogText.Length > 0 Then
-                LogText.AppendLine()
+            If sb.Length > 0 Then
+                sb.AppendLine()
             End If
             ' Display names shorter than 30 characters are padded with dots to 30 so the
             ' colons line up: /db:<name> (10 characters) gets 20 dots. Longer names are
             ' written unpadded.
             If p.DisplayName.Length < 30 Then
-                LogText.Append(p.DisplayName & StrDup(30 - p.DisplayName.Length, "."))
+                sb.Append(p.DisplayName & StrDup(30 - p.DisplayName.Length, "."))
             Else
-                LogText.Append(p.DisplayName)
+                sb.Append(p.DisplayName)
             End If
-            LogText.Append(": ")
+            sb.Append(": ")
             ' A set password is replaced by a fixed eight asterisks, so its length is hidden
             ' too. An empty one is logged as empty.
             If p.Name = NameOf(Password) AndAlso Not String.IsNullOrEmpty(Me.Password) Then
-                LogText.Append("********")
+                sb.Append("********")
             Else
-                LogText.Append(p.GetValue(Me))
+                sb.Append(p.GetValue(Me))
             End If
         Next
-        LogText.AppendLine()
-        LogText.Append(StrDup(80, "-"c))
-        Return LogText.ToString()
+        sb.AppendLine()
+        sb.Append(StrDup(80, "-"c))
+        Return sb.ToString()
     End Function
 
     ''' <summary>
@@ -573,7 +573,7 @@ Public Class Parameters
                 ' The extension compare ignores case, so .DBDF passes. The existence check
                 ' below still runs, so one wrong path can report both errors.
                 result = False
-                Me.SetColumnError($"Die angegebene Datei hat die falsche Dateiendung ""{IO.Path.GetExtension(Me.DBShemaFilePath)}"". Gültig ist ""{".dbdf"}""", NameOf(DBShemaFilePath))
+                Me.SetColumnError($"Die angegebene Datei hat die falsche Dateiendung ""{IO.Path.GetExtension(Me.DBShemaFilePath)}"". Gültig ist "".dbdf""", NameOf(DBShemaFilePath))
             End If
             'Die Datei muss exsistieren
             If System.IO.File.Exists(Me.DBShemaFilePath) = False Then
@@ -618,7 +618,7 @@ Public Class Parameters
                 End If
             Else
                 'Servername und/oder Datenbankname dürfen nicht angegeben sein
-                If Me.ProviderName = Nothing Then
+                If Me.ProviderName = ProviderName.None Then
                     'Fehler kommt weiter oben vor
                 Else
                     Dim connHelper As New DbConnectionStringHelper(Me.ProviderName) With {.ConnectionString = Me.ConnectionString}
