@@ -30,9 +30,9 @@ Friend Module AnywhereDBHelper
         Try
             ' The connection goes to the temporary empty database. The target file is named only
             ' inside the ALTER DATABASE statements.
-            Using conn As DbConnection = DbProviderExtensions.CreateDbConnection(ProviderName.ADO_ODBC, GetAnyTempDBConnectionStr()),
-                  cmd As DbCommand = DbProviderExtensions.CreateDbCommand(ProviderName.ADO_ODBC, conn)
-                cmd.Connection.Open()
+            Using conn As DbConnection = ProviderName.ADO_ODBC.CreateDbConnection(GetAnyTempDBConnectionStr()),
+                  cmd As DbCommand = ProviderName.ADO_ODBC.CreateDbCommand(conn)
+                conn.Open()
                 Dim sb As New StringBuilder()
 
                 'Remove Logging
@@ -55,7 +55,7 @@ Friend Module AnywhereDBHelper
                 cmd.CommandText = sb.ToString()
                 cmd.ExecuteNonQuery()
 
-                cmd.Connection.Close()
+                conn.Close()
             End Using
         Finally
             ' Cleanup runs after the Using block has closed the connection, also when it failed.

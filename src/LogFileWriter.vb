@@ -24,7 +24,7 @@ Public NotInheritable Class LogFileWriter
 
     Public Sub Write(ByVal fileName As String, ByVal content As String)
         ' A Nothing or blank file name is ignored.
-        If fileName Is Nothing OrElse String.IsNullOrWhiteSpace(fileName) Then Return
+        If String.IsNullOrWhiteSpace(fileName) Then Return
 
         SyncLock _syncObject
             ' Each call appends one CRLF-terminated line in Windows-1252. Nothing as content

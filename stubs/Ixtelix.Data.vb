@@ -32,9 +32,9 @@ Namespace Global.Ixtelix.Data.Core
             Return New StandInDbConnection(connectionString)
         End Function
 
+        <Extension>
         Public Function CreateDbCommand(provider As ProviderName, connection As DbConnection) As DbCommand
-            Dim cmd As DbCommand = connection.CreateCommand()
-            Return cmd
+            Return connection.CreateCommand()
         End Function
 
         <Extension>
