@@ -15,7 +15,6 @@ Namespace Global.Ixtelix.Core
         Private ReadOnly _data As New Dictionary(Of String, Object)
         Private ReadOnly _errors As New Dictionary(Of String, ErrorMsg)
         Private _error As String
-        Private _editing As Boolean
 
         Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
 
@@ -42,17 +41,14 @@ Namespace Global.Ixtelix.Core
         End Function
 
         Public Sub BeginEdit() Implements IEditableObject.BeginEdit
-            _editing = True
         End Sub
 
         Public Sub EndEdit() Implements IEditableObject.EndEdit
-            _editing = False
             ClearErrors()
             Validating()
         End Sub
 
         Public Sub CancelEdit() Implements IEditableObject.CancelEdit
-            _editing = False
         End Sub
 
         Private Sub ClearErrors()

@@ -2,7 +2,7 @@ Imports Ixtelix.Data.Core
 Imports Microsoft.Data.ConnectionUI
 Imports Entity.DBShema
 
-''' <summary>The parameter dialog's jobs, through the code its buttons run.</summary>
+''' <summary>The parameter dialog, through the code its buttons run.</summary>
 Public Class DialogTests
 
     ''' <summary>Answers the connection dialog once it is open, as its user would.</summary>

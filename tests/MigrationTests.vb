@@ -1,4 +1,4 @@
-''' <summary>Jobs 10 to 16: the migration workflow, run as the user runs the program.</summary>
+''' <summary>The migration workflow, run as the user runs the program.</summary>
 Public Class MigrationTests
 
 

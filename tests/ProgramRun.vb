@@ -88,7 +88,7 @@ Public NotInheritable Class ProgramRun
             .RedirectStandardInput = True,
             .RedirectStandardOutput = True,
             .RedirectStandardError = True}
-        psi.EnvironmentVariables("DBMIG_STANDIN_DATA") = DataFolder
+        psi.EnvironmentVariables(Ixtelix.Data.StandInDatabase.DataFolderSetting) = DataFolder
         Using p As Process = Process.Start(psi)
             p.StandardInput.Close()
             Dim errTask = p.StandardError.ReadToEndAsync()

@@ -98,9 +98,9 @@ Public Class SqlScriptGeneratorTests
 
     <Fact>
     Public Sub ExecuteSqlScriptRecordsOnlyCommittedCommandsInOrder()
-        Dim saved As String = Environment.GetEnvironmentVariable("DBMIG_STANDIN_DATA")
+        Dim saved As String = Environment.GetEnvironmentVariable(Ixtelix.Data.StandInDatabase.DataFolderSetting)
         Dim folder As String = Path.Combine(Path.GetTempPath(), "DBMigSql-" & Guid.NewGuid().ToString("N"))
-        Environment.SetEnvironmentVariable("DBMIG_STANDIN_DATA", folder)
+        Environment.SetEnvironmentVariable(Ixtelix.Data.StandInDatabase.DataFolderSetting, folder)
         Try
             Dim batches As String = Path.Combine(folder, "srv", "shop", "batches.sql")
             Dim info As New DatabaseInfo(ProviderName.SqlClient, "Data Source=srv;Initial Catalog=shop", False, False)
@@ -117,7 +117,7 @@ Public Class SqlScriptGeneratorTests
             Assert.Equal({"CREATE TABLE a (x int)", "GO", "INSERT a VALUES (1)", "GO"}, IO.File.ReadAllLines(batches))
             info.CloseConnection()
         Finally
-            Environment.SetEnvironmentVariable("DBMIG_STANDIN_DATA", saved)
+            Environment.SetEnvironmentVariable(Ixtelix.Data.StandInDatabase.DataFolderSetting, saved)
             If Directory.Exists(folder) Then Directory.Delete(folder, True)
         End Try
     End Sub

@@ -1,4 +1,4 @@
-''' <summary>Job 9: the version check of Main, run as the user runs the program.</summary>
+''' <summary>The version check of Main, run as the user runs the program.</summary>
 Public Class VersionCheckTests
 
     <Fact>

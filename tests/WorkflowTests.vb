@@ -1,5 +1,4 @@
 Imports System.Activities
-Imports System.Text
 
 ''' <summary>The start, end and cancel branches of Workflow1, run the way Main runs it.</summary>
 Public Class WorkflowTests
@@ -15,7 +14,7 @@ Public Class WorkflowTests
             invalid.EndEdit()
             Assert.True(invalid.HasErrors)
             Assert.IsType(Of WorkflowTerminatedException)(RunWorkflow(invalid))
-            Dim log As String = File.ReadAllText(run.FilePath("invalid.log"), Encoding.GetEncoding(1252))
+            Dim log As String = run.ReadLog("invalid.log")
             Assert.Contains("Folgende Parameter-Einstellungen wurden verwendet:", log)
             Assert.Contains("Start: ", log)
             Assert.Contains("Ende: ", log)
@@ -23,7 +22,7 @@ Public Class WorkflowTests
 
             Dim noDatabase As New Parameters With {.DBShemaFilePath = run.FilePath("Shop.dbdf"), .Provider = "sql", .SqlServer = "srv", .Trusted = True, .LogFilePath = run.FilePath("connection.log")}
             Assert.IsType(Of WorkflowTerminatedException)(RunWorkflow(noDatabase))
-            log = File.ReadAllText(run.FilePath("connection.log"), Encoding.GetEncoding(1252))
+            log = run.ReadLog("connection.log")
             Assert.Contains("Es ist ein Fehler beim herstellen der Datenbankverbindung aufgetreten:", log)
             Assert.Contains("Ende: ", log)
         End Using

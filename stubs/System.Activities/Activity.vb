@@ -64,8 +64,7 @@ Namespace Global.System.Activities
 
         ''' <summary>Runs the activity as an expression and returns its result.</summary>
         Friend Overridable Function Evaluate(env As ExecutionScope) As Object
-            Dim context As CodeActivityContext = BindArguments(env)
-            Return ExecuteForResult(context)
+            Return ExecuteForResult(BindArguments(env))
         End Function
 
         Friend Overridable Function ExecuteForResult(context As CodeActivityContext) As Object

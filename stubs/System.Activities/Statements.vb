@@ -87,16 +87,12 @@ Namespace Global.System.Activities.Statements
 
         Public ReadOnly Property Catches As New Collection(Of [Catch])
 
-        Public Property [Finally] As Activity
-
         Friend Overrides Sub Run(env As ExecutionScope)
             Try
                 [Try]?.Run(env)
             Catch ex As Exception When Not TypeOf ex Is WorkflowTerminatedException AndAlso Catches.Any(Function(c) c.ExceptionType.IsInstanceOfType(ex))
                 Dim handler As [Catch] = Catches.First(Function(c) c.ExceptionType.IsInstanceOfType(ex))
                 handler.Handle(ex, env)
-            Finally
-                [Finally]?.Run(env)
             End Try
         End Sub
     End Class
@@ -136,7 +132,7 @@ Namespace Global.System.Activities.Statements
         End Sub
     End Class
 
-    ''' <summary>Runs the case whose key equals Expression, else Default.</summary>
+    ''' <summary>Runs the case whose key equals Expression.</summary>
     <ContentProperty("Cases")>
     Public NotInheritable Class Switch(Of T)
         Inherits Activity
@@ -145,13 +141,10 @@ Namespace Global.System.Activities.Statements
 
         Public ReadOnly Property Cases As IDictionary(Of T, Activity) = New Dictionary(Of T, Activity)
 
-        Public Property [Default] As Activity
-
         Friend Overrides Sub Run(env As ExecutionScope)
             Dim key As T = CType(Expression.CreateLocation(env).Value, T)
             Dim selected As Activity = Nothing
-            If key Is Nothing OrElse Not Cases.TryGetValue(key, selected) Then selected = [Default]
-            selected?.Run(env)
+            If key IsNot Nothing AndAlso Cases.TryGetValue(key, selected) Then selected?.Run(env)
         End Sub
     End Class
 
@@ -161,21 +154,15 @@ Namespace Global.System.Activities.Statements
 
         Public Property Reason As InArgument(Of String)
 
-        Public Property Exception As InArgument(Of Exception)
-
         Friend Overrides Sub Run(env As ExecutionScope)
-            Dim cause As Exception = If(Exception Is Nothing, Nothing, CType(Exception.CreateLocation(env).Value, Exception))
-            Dim text As String = If(Reason Is Nothing, cause?.Message, CStr(Reason.CreateLocation(env).Value))
-            Throw New WorkflowTerminatedException(text, cause)
+            Throw New WorkflowTerminatedException(If(Reason Is Nothing, Nothing, CStr(Reason.CreateLocation(env).Value)), Nothing)
         End Sub
     End Class
 
-    ''' <summary>Calls a method of TargetObject, or a shared method of TargetType, with Parameters.</summary>
+    ''' <summary>Calls a method of TargetObject with Parameters.</summary>
     <ContentProperty("Parameters")>
     Public NotInheritable Class InvokeMethod
         Inherits Activity
-
-        Public Property TargetType As Type
 
         Public Property TargetObject As InArgument
 
@@ -188,8 +175,8 @@ Namespace Global.System.Activities.Statements
         Friend Overrides Sub Run(env As ExecutionScope)
             Dim target As Object = TargetObject?.CreateLocation(env).Value
             Dim locations As List(Of Location) = Parameters.Select(Function(p) p.CreateLocation(env)).ToList()
-            Dim flags As BindingFlags = BindingFlags.Public Or If(target Is Nothing, BindingFlags.Static, BindingFlags.Instance)
-            Dim type As Type = If(target Is Nothing, TargetType, target.GetType())
+            Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.Instance
+            Dim type As Type = target.GetType()
             Dim method As MethodInfo = type.GetMethod(MethodName, flags, Nothing, Parameters.Select(Function(p) If(TypeOf p Is OutArgument, p.ArgumentType.MakeByRefType(), p.ArgumentType)).ToArray(), Nothing)
             If method Is Nothing Then Throw New MissingMethodException(type.FullName, MethodName)
             Dim values() As Object = locations.Select(Function(l) l.Value).ToArray()

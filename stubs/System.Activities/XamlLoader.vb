@@ -98,8 +98,7 @@ Namespace Global.System.Activities.XamlIntegration
                 prop.SetValue(obj, Nothing)
             ElseIf text.StartsWith("{PropertyReference ") Then
                 Dim rootProperty As PropertyInfo = _root.GetType().GetProperty(text.Substring(19).TrimEnd("}"c).Trim())
-                Dim root As Activity = _root
-                CType(obj, IDelegateReference).SetDelegateReference(Function() CType(rootProperty.GetValue(root), ActivityDelegate))
+                CType(obj, IDelegateReference).SetDelegateReference(Function() CType(rootProperty.GetValue(_root), ActivityDelegate))
             ElseIf GetType(Argument).IsAssignableFrom(pt) Then
                 Dim arg As Argument = CType(Activator.CreateInstance(pt), Argument)
                 arg.Expression = CreateExpression(arg.ArgumentType, TypeOf arg Is OutArgument, text)
