@@ -19,8 +19,8 @@ Partial Public Class RunSqlScript
         ''' </summary>
         Friend Function __Expr40GetTree() As Global.System.Linq.Expressions.Expression
             ' Two CrLf pairs leave a blank line between the error text and the closing notice.
-            Dim ___expressionValue As Global.System.Linq.Expressions.Expression(Of Func(Of String)) = Function() execScr.ErrText & ControlChars.CrLf & ControlChars.CrLf & "Änderungen wurden verworfen!"
-            Return RewriteExpressionTree(___expressionValue)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Func(Of String)) = Function() execScr.ErrText & ControlChars.CrLf & ControlChars.CrLf & "Änderungen wurden verworfen!"
+            Return RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute()> _
@@ -38,8 +38,8 @@ Partial Public Class RunSqlScript
         End Function
 
         Friend Function __Expr42GetTree() As Global.System.Linq.Expressions.Expression
-            Dim ___expressionValue As Global.System.Linq.Expressions.Expression(Of Func(Of String)) = Function() tmpText
-            Return RewriteExpressionTree(___expressionValue)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Func(Of String)) = Function() tmpText
+            Return RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute()> _
@@ -56,8 +56,8 @@ Partial Public Class RunSqlScript
         Friend Function __Expr43GetTree() As Global.System.Linq.Expressions.Expression
             ' The explicit cast makes the tree refer to tmpText through this context type,
             ' matching the member __Expr43Get reads.
-            Dim ___expressionValue As Global.System.Linq.Expressions.Expression(Of Func(Of Global.System.Exception)) = Function() New Global.System.InvalidOperationException(DirectCast(Me, Global.DBMigration.RunSqlScript.RunSqlScript_TypedDataContext4_ForReadOnly).tmpText)
-            Return RewriteExpressionTree(___expressionValue)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Func(Of Global.System.Exception)) = Function() New Global.System.InvalidOperationException(DirectCast(Me, Global.DBMigration.RunSqlScript.RunSqlScript_TypedDataContext4_ForReadOnly).tmpText)
+            Return RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute()> _
@@ -254,8 +254,8 @@ Partial Public Class RunSqlScript
 
         Friend Function __Expr32GetTree() As Global.System.Linq.Expressions.Expression
             ' Must match __Expr32Get exactly, so both paths produce the same message.
-            Dim ___expressionValue As Global.System.Linq.Expressions.Expression(Of Func(Of String)) = Function() "Cmd Execute Error: " & exception.Message & ControlChars.CrLf & "StackTrace: " & exception.StackTrace
-            Return RewriteExpressionTree(___expressionValue)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Func(Of String)) = Function() "Cmd Execute Error: " & exception.Message & ControlChars.CrLf & "StackTrace: " & exception.StackTrace
+            Return RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute()> _

@@ -673,8 +673,8 @@ Partial Private Class RunSqlScript_TypedDataContext2
     ''' against this context's locations.
     ''' </summary>
     Friend Function __Expr2GetTree() As Global.System.Linq.Expressions.Expression
-        Dim t As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of System.String)) = Function() Me.execScr.ScriptFilePath
-        Return MyBase.RewriteExpressionTree(t)
+        Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of System.String)) = Function() Me.execScr.ScriptFilePath
+        Return MyBase.RewriteExpressionTree(expressionTree)
     End Function
 
     ''' <summary>
@@ -712,8 +712,8 @@ Partial Private Class RunSqlScript_TypedDataContext2
     End Sub
 
     Friend Function __Expr5GetTree() As Global.System.Linq.Expressions.Expression
-        Dim t As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of System.String)) = Function() Me.execScr.SqlScriptText
-        Return MyBase.RewriteExpressionTree(t)
+        Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of System.String)) = Function() Me.execScr.SqlScriptText
+        Return MyBase.RewriteExpressionTree(expressionTree)
     End Function
 
     <Global.System.Diagnostics.DebuggerHiddenAttribute()>  _
@@ -740,8 +740,8 @@ Partial Private Class RunSqlScript_TypedDataContext2
     Friend Function __Expr7GetTree() As Global.System.Linq.Expressions.Expression
         ' This DBInfo is the property of the object in execScr, not the step's DBInfo variable at
         ' slot 3.
-        Dim t As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.Ixtelix.Data.Info.DatabaseInfo)) = Function() Me.execScr.DBInfo
-        Return MyBase.RewriteExpressionTree(t)
+        Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.Ixtelix.Data.Info.DatabaseInfo)) = Function() Me.execScr.DBInfo
+        Return MyBase.RewriteExpressionTree(expressionTree)
     End Function
 
     <Global.System.Diagnostics.DebuggerHiddenAttribute()>  _
@@ -768,8 +768,8 @@ Partial Private Class RunSqlScript_TypedDataContext2
     Friend Function __Expr9GetTree() As Global.System.Linq.Expressions.Expression
         ' This CmdTimeout is the property of the object in execScr, not the step's CmdTimeout
         ' field at slot 1. Setting it leaves that field and its variable unchanged.
-        Dim t As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of System.Int32)) = Function() Me.execScr.CmdTimeout
-        Return MyBase.RewriteExpressionTree(t)
+        Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of System.Int32)) = Function() Me.execScr.CmdTimeout
+        Return MyBase.RewriteExpressionTree(expressionTree)
     End Function
 
     <Global.System.Diagnostics.DebuggerHiddenAttribute()>  _

@@ -61,7 +61,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr22GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Dbdf.LastVersionWithAllTables,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)) = Function() Dbdf.LastVersionWithAllTables
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -128,7 +128,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr28GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() oldVersion.View,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)) = Function() oldVersion.View
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -143,7 +143,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr30GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() newVersion,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)) = Function() newVersion
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -158,7 +158,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr32GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() newVersion,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)) = Function() newVersion
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -173,7 +173,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr39GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.CheckOnly,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Boolean)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Boolean)) = Function() Params.CheckOnly
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -188,7 +188,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr40GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -203,7 +203,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr41GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Global.DBMigration.SqlScriptGenerator.ShemaDiffList.InfoText,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Global.DBMigration.SqlScriptGenerator.ShemaDiffList.InfoText
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -220,7 +220,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr42GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -235,7 +235,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr43GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() newVersion,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)) = Function() newVersion
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -250,7 +250,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr45GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() oldVersion,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Entity.DBShema.DBVersion)) = Function() oldVersion
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -265,7 +265,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr46GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.DBMigration.Parameters)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.DBMigration.Parameters)) = Function() Params
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -280,7 +280,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr51GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() StrDup(80,"-"),Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() StrDup(80,"-")
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -296,7 +296,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr52GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -311,7 +311,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr53GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -326,7 +326,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr54GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.CreateTables,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Boolean)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Boolean)) = Function() Params.CreateTables
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -341,7 +341,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr161GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() DateTime.Now,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Date)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Date)) = Function() DateTime.Now
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -356,7 +356,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr163GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() ("Ende: "& endDateTime.ToString("G")),Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() ("Ende: "& endDateTime.ToString("G"))
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -373,7 +373,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr164GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -388,7 +388,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr165GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() (endDateTime- startDateTime),Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of TimeSpan)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of TimeSpan)) = Function() (endDateTime- startDateTime)
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -405,7 +405,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr167GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() StrDup(80,"-"),Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() StrDup(80,"-")
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -420,7 +420,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr168GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -435,7 +435,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr169GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -450,7 +450,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr170GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() ("Anzahl geänderte Tabellen: "& countChanges.ToString()),Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() ("Anzahl geänderte Tabellen: "& countChanges.ToString())
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -469,7 +469,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr171GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -484,7 +484,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr172GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() ("Anzahl erstellte Tabellen: "& countMissing.ToString()),Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() ("Anzahl erstellte Tabellen: "& countMissing.ToString())
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -499,7 +499,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr173GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -514,7 +514,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr174GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() ("Anzahl Tabellen ohne Änderung: "& countNoChanges.ToString()),Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() ("Anzahl Tabellen ohne Änderung: "& countNoChanges.ToString())
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -529,7 +529,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr175GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -544,7 +544,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr176GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() (("Dauer: "& Math.Floor(duration.TotalMinutes).ToString("N0")& "min ")& duration.Seconds.ToString("N0")& "s ")& duration.Milliseconds.ToString("N0")& "ms",Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() (("Dauer: "& Math.Floor(duration.TotalMinutes).ToString("N0")& "min ")& duration.Seconds.ToString("N0")& "s ")& duration.Milliseconds.ToString("N0")& "ms"
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -562,7 +562,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr177GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -577,7 +577,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr178GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() StrDup(80,"-"),Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() StrDup(80,"-")
             Return RewriteExpressionTree(expr)
         End Function
         
@@ -592,7 +592,7 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr179GetTree() As Global.System.Linq.Expressions.Expression
-            Dim expr = DirectCast(Function() Params.LogFilePath,Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)))
+            Dim expr As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of String)) = Function() Params.LogFilePath
             Return RewriteExpressionTree(expr)
         End Function
         

@@ -90,8 +90,8 @@ Partial Public Class Workflow1
         ''' bodies must stay identical.
         ''' </summary>
         Friend Function __Expr9GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() cancel
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() cancel
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -128,8 +128,8 @@ Partial Public Class Workflow1
         ''' even when its text matches another one.
         ''' </summary>
         Friend Function __Expr16GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() cancel
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() cancel
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -262,8 +262,8 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Function __Expr6GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() Params.HasErrors
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() Params.HasErrors
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -277,8 +277,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr7GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.ErrText
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.ErrText
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -292,8 +292,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr8GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -307,8 +307,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr10GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() cancel
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() cancel
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -325,8 +325,8 @@ Partial Public Class Workflow1
             ' Evaluated each time the expression runs, so it gives the time of evaluation. "G" is
             ' the general format, a short date plus a long time in the current culture, so the
             ' text differs between machine locales.
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() "Ende: " + DateTime.Now.ToString("G")
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() "Ende: " + DateTime.Now.ToString("G")
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -340,8 +340,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr12GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -357,9 +357,9 @@ Partial Public Class Workflow1
         Friend Function __Expr13GetTree() As Global.System.Linq.Expressions.Expression 
             ' OrElse short-circuits, so TestConnection runs only when CreateTables is False. Using
             ' Or instead would call TestConnection every time.
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() ((Params.CreateTables) _
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() ((Params.CreateTables) _
                         OrElse Params.TestConnection())
-            Return MyBase.RewriteExpressionTree(l)
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -374,8 +374,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr14GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.ErrText
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.ErrText
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -389,8 +389,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr15GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -404,8 +404,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr17GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() cancel
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Boolean)) = Function() cancel
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -419,8 +419,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr18GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() "Ende: " + DateTime.Now.ToString("G")
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() "Ende: " + DateTime.Now.ToString("G")
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -434,8 +434,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr19GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -604,8 +604,8 @@ Partial Public Class Workflow1
             ' Reads ex.Message directly, so ex must hold an exception when this is evaluated. If
             ' ex is Nothing, evaluation throws NullReferenceException. Example: the message
             ' "Timeout" gives "Error: Timeout".
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() "Error: " + ex.Message
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() "Error: " + ex.Message
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -619,8 +619,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr35GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -634,8 +634,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr36GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() "Ende: " + DateTime.Now.ToString("G")
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() "Ende: " + DateTime.Now.ToString("G")
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -649,8 +649,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr37GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() Params.LogFilePath
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -664,8 +664,8 @@ Partial Public Class Workflow1
         End Function
 
         Friend Function __Expr38GetTree() As Global.System.Linq.Expressions.Expression 
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Exception)) = Function() ex
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.Exception)) = Function() ex
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _
@@ -884,8 +884,8 @@ Partial Public Class Workflow1
         Friend Function __Expr49GetTree() As Global.System.Linq.Expressions.Expression 
             ' Returns the stored string as it is, including Nothing if tmpLog has never been
             ' assigned.
-            Dim l AS Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() tmpLog
-            Return MyBase.RewriteExpressionTree(l)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Global.System.Func(Of Global.System.String)) = Function() tmpLog
+            Return MyBase.RewriteExpressionTree(expressionTree)
         End Function
 
         <Global.System.Diagnostics.DebuggerHiddenAttribute> _

@@ -21,8 +21,8 @@ Partial Public Class Workflow1
         Friend Function __Expr65GetTree() As System.Linq.Expressions.Expression
             ' This tree and __Expr65Get must return the same value. The tree is rewritten for
             ' runtime inspection, while the getter is what is actually evaluated.
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of System.IO.TextWriter)) = Function() scriptFile
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of System.IO.TextWriter)) = Function() scriptFile
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -130,8 +130,8 @@ Partial Public Class Workflow1
         End Sub
         
         Friend Function __Expr123GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() CommandsCount
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() CommandsCount
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -240,8 +240,8 @@ Partial Public Class Workflow1
             ' instance fields. Renaming or moving either field makes GetField return Nothing, and
             ' building the tree then fails at runtime. AddChecked throws OverflowException instead
             ' of wrapping around.
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = System.Linq.Expressions.Expression.Lambda(Of System.Func(Of Boolean))(System.Linq.Expressions.Expression.GreaterThan(System.Linq.Expressions.Expression.AddChecked(System.Linq.Expressions.Expression.Field(System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext2_ForReadOnly).GetField("countChanges", (System.Reflection.BindingFlags.GetField Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)))), System.Linq.Expressions.Expression.Field(System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext2_ForReadOnly).GetField("countMissing", (System.Reflection.BindingFlags.GetField Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance))))), System.Linq.Expressions.Expression.Constant(0, GetType(Integer)), false, Nothing), New System.Linq.Expressions.ParameterExpression(-1) {})
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = System.Linq.Expressions.Expression.Lambda(Of System.Func(Of Boolean))(System.Linq.Expressions.Expression.GreaterThan(System.Linq.Expressions.Expression.AddChecked(System.Linq.Expressions.Expression.Field(System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext2_ForReadOnly).GetField("countChanges", (System.Reflection.BindingFlags.GetField Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)))), System.Linq.Expressions.Expression.Field(System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext2_ForReadOnly).GetField("countMissing", (System.Reflection.BindingFlags.GetField Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance))))), System.Linq.Expressions.Expression.Constant(0, GetType(Integer)), false, Nothing), New System.Linq.Expressions.ParameterExpression(-1) {})
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -257,8 +257,8 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr119GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() Params.LogFilePath
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() Params.LogFilePath
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -276,8 +276,8 @@ Partial Public Class Workflow1
             ' Workflow1_TypedDataContext1_ForReadOnly, and get_CreateScript as a public getter on
             ' Parameters. Both names must match the declarations exactly or the tree cannot be
             ' built.
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = System.Linq.Expressions.Expression.Lambda(Of System.Func(Of Boolean))(System.Linq.Expressions.Expression.AndAlso(System.Linq.Expressions.Expression.Not(System.Linq.Expressions.Expression.[Property](System.Linq.Expressions.Expression.[Property](System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext1_ForReadOnly).GetMethod("get_Params", (System.Reflection.BindingFlags.GetProperty Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)), Nothing, New System.Type(-1) {}, Nothing)), GetType(DBMigration.Parameters).GetMethod("get_CreateScript", New System.Type(-1) {}))), System.Linq.Expressions.Expression.GreaterThan(System.Linq.Expressions.Expression.AddChecked(System.Linq.Expressions.Expression.Field(System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext2_ForReadOnly).GetField("countChanges", (System.Reflection.BindingFlags.GetField Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)))), System.Linq.Expressions.Expression.Field(System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext2_ForReadOnly).GetField("countMissing", (System.Reflection.BindingFlags.GetField Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance))))), System.Linq.Expressions.Expression.Constant(0, GetType(Integer)), false, Nothing)), New System.Linq.Expressions.ParameterExpression(-1) {})
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = System.Linq.Expressions.Expression.Lambda(Of System.Func(Of Boolean))(System.Linq.Expressions.Expression.AndAlso(System.Linq.Expressions.Expression.Not(System.Linq.Expressions.Expression.[Property](System.Linq.Expressions.Expression.[Property](System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext1_ForReadOnly).GetMethod("get_Params", (System.Reflection.BindingFlags.GetProperty Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)), Nothing, New System.Type(-1) {}, Nothing)), GetType(DBMigration.Parameters).GetMethod("get_CreateScript", New System.Type(-1) {}))), System.Linq.Expressions.Expression.GreaterThan(System.Linq.Expressions.Expression.AddChecked(System.Linq.Expressions.Expression.Field(System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext2_ForReadOnly).GetField("countChanges", (System.Reflection.BindingFlags.GetField Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance)))), System.Linq.Expressions.Expression.Field(System.Linq.Expressions.Expression.Constant(Me, GetType(Workflow1.Workflow1_TypedDataContext8_ForReadOnly)), GetType(Workflow1.Workflow1_TypedDataContext2_ForReadOnly).GetField("countMissing", (System.Reflection.BindingFlags.GetField Or (System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance))))), System.Linq.Expressions.Expression.Constant(0, GetType(Integer)), false, Nothing)), New System.Linq.Expressions.ParameterExpression(-1) {})
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -295,8 +295,8 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr121GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() Params.SqlScriptFilePath
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() Params.SqlScriptFilePath
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -310,8 +310,8 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr122GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() Params.CmdTimeout
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() Params.CmdTimeout
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -325,8 +325,8 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr124GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Ixtelix.Data.Info.DatabaseInfo)) = Function() Params.DBInfo
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Ixtelix.Data.Info.DatabaseInfo)) = Function() Params.DBInfo
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -342,8 +342,8 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr125GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = Function() Params.IsTest
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = Function() Params.IsTest
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -357,9 +357,9 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr128GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = Function() (Params.FixRelationData _
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = Function() (Params.FixRelationData _
                             AndAlso (Params.RelNoCheck = false))
-            Return Me.RewriteExpressionTree(value)
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -376,8 +376,8 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr157GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Ixtelix.Data.Info.DatabaseInfo)) = Function() Params.DBInfo
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Ixtelix.Data.Info.DatabaseInfo)) = Function() Params.DBInfo
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -476,8 +476,8 @@ Partial Public Class Workflow1
         End Sub
         
         Friend Function __Expr75GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = Function() tableStructChanged
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Boolean)) = Function() tableStructChanged
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -504,8 +504,8 @@ Partial Public Class Workflow1
         End Sub
         
         Friend Function __Expr76GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of DBMigration.SqlScriptGenerator.DiffInfo)) = Function() UkStatus
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of DBMigration.SqlScriptGenerator.DiffInfo)) = Function() UkStatus
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -530,8 +530,8 @@ Partial Public Class Workflow1
         End Sub
         
         Friend Function __Expr77GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() countNoChanges
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() countNoChanges
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -558,8 +558,8 @@ Partial Public Class Workflow1
         End Sub
         
         Friend Function __Expr80GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() countMissing
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() countMissing
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -584,8 +584,8 @@ Partial Public Class Workflow1
         End Sub
         
         Friend Function __Expr81GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() countChanges
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = Function() countChanges
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -610,8 +610,8 @@ Partial Public Class Workflow1
         End Sub
         
         Friend Function __Expr82GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of DBMigration.SqlScriptGenerator.DiffInfo)) = Function() PkStatus
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of DBMigration.SqlScriptGenerator.DiffInfo)) = Function() PkStatus
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -747,8 +747,8 @@ Partial Public Class Workflow1
         End Sub
         
         Friend Function __Expr71GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() Params.LogFilePath
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() Params.LogFilePath
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -764,8 +764,8 @@ Partial Public Class Workflow1
         Friend Function __Expr72GetTree() As System.Linq.Expressions.Expression
             ' InfoText is read from the class itself and not from any location, so its value does
             ' not depend on the offset.
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() DBMigration.SqlScriptGenerator.ShemaDiffList.InfoText
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() DBMigration.SqlScriptGenerator.ShemaDiffList.InfoText
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -779,8 +779,8 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr73GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() Params.LogFilePath
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of String)) = Function() Params.LogFilePath
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -796,8 +796,8 @@ Partial Public Class Workflow1
         Friend Function __Expr74GetTree() As System.Linq.Expressions.Expression
             ' newVersion is an inherited member of the read-only chain. This context only reads it
             ' and never assigns it.
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Entity.DBShema.DBVersion)) = Function() newVersion
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Entity.DBShema.DBVersion)) = Function() newVersion
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
         <System.Diagnostics.DebuggerHidden()>  _
@@ -811,8 +811,8 @@ Partial Public Class Workflow1
         End Function
         
         Friend Function __Expr78GetTree() As System.Linq.Expressions.Expression
-            Dim value As System.Linq.Expressions.Expression(Of System.Func(Of Entity.DBShema.DBVersion)) = Function() oldVersion
-            Return Me.RewriteExpressionTree(value)
+            Dim expressionTree As System.Linq.Expressions.Expression(Of System.Func(Of Entity.DBShema.DBVersion)) = Function() oldVersion
+            Return Me.RewriteExpressionTree(expressionTree)
         End Function
         
     End Class
