@@ -611,7 +611,7 @@ Partial Public Class CheckDBShema
                 Return CType(Me.GetVariableValue((11 + Me.locationsOffset)),Entity.DBShema.Table)
             End Get
             Set(ByVal value As Entity.DBShema.Table)
-                Me.SetVariableValue((11 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((11 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -634,7 +634,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -693,7 +693,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -737,7 +737,7 @@ Partial Public Class CheckDBShema
                 Return CType(Me.GetVariableValue((12 + Me.locationsOffset)),Entity.DBShema.Table)
             End Get
             Set(ByVal value As Entity.DBShema.Table)
-                Me.SetVariableValue((12 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((12 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -746,7 +746,7 @@ Partial Public Class CheckDBShema
                 Return CType(Me.GetVariableValue((13 + Me.locationsOffset)),DBMigration.SqlScriptGenerator.ShemaDiffList)
             End Get
             Set(ByVal value As DBMigration.SqlScriptGenerator.ShemaDiffList)
-                Me.SetVariableValue((13 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((13 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -769,7 +769,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -783,7 +783,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Protected Overrides Sub SetValueTypeValues()
-            Me.SetVariableValue((14 + Me.locationsOffset), CType(Me.isChanged,Object))
+            Me.SetVariableValue((14 + Me.locationsOffset), Me.isChanged)
             MyBase.SetValueTypeValues
         End Sub
 
@@ -932,7 +932,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1077,7 +1077,7 @@ Partial Public Class CheckDBShema
                 Return CType(Me.GetVariableValue((15 + Me.locationsOffset)),String)
             End Get
             Set(ByVal value As String)
-                Me.SetVariableValue((15 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((15 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -1100,7 +1100,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1211,7 +1211,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1328,7 +1328,7 @@ Partial Public Class CheckDBShema
                 Return CType(Me.GetVariableValue((15 + Me.locationsOffset)),String)
             End Get
             Set(ByVal value As String)
-                Me.SetVariableValue((15 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((15 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -1351,7 +1351,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1540,7 +1540,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1692,7 +1692,7 @@ Partial Public Class CheckDBShema
                 Return CType(Me.GetVariableValue((15 + Me.locationsOffset)),String)
             End Get
             Set(ByVal value As String)
-                Me.SetVariableValue((15 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((15 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -1715,7 +1715,7 @@ Partial Public Class CheckDBShema
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)

@@ -54,9 +54,7 @@ Partial Public Class RunSqlScript
 
 
         Friend Function __Expr43GetTree() As Global.System.Linq.Expressions.Expression
-            ' The explicit cast makes the tree refer to tmpText through this context type,
-            ' matching the member __Expr43Get reads.
-            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Func(Of Global.System.Exception)) = Function() New Global.System.InvalidOperationException(DirectCast(Me, Global.DBMigration.RunSqlScript.RunSqlScript_TypedDataContext4_ForReadOnly).tmpText)
+            Dim expressionTree As Global.System.Linq.Expressions.Expression(Of Func(Of Global.System.Exception)) = Function() New Global.System.InvalidOperationException(tmpText)
             Return RewriteExpressionTree(expressionTree)
         End Function
 

@@ -21,7 +21,7 @@ Partial Class RunSqlScript
          Public Function InvokeExpression(expressionId As Integer, locations As System.Collections.Generic.IList(Of System.Activities.Location)) As Object Implements System.Activities.XamlIntegration.ICompiledExpressionRoot.InvokeExpression
             ' rootActivity is filled in lazily, and only on the first call, so it is never Nothing
             ' after this point. Later calls keep the first value rather than resetting it.
-            If Object.ReferenceEquals(rootActivity, Nothing) Then
+            If rootActivity Is Nothing Then
                 rootActivity = Me
             End If
             ' Each case number is the expression id fixed when the workflow was compiled, so cases

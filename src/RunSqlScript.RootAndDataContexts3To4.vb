@@ -413,7 +413,7 @@ Partial Public Class RunSqlScript
                 Return CType(Me.GetVariableValue((10 + Me.locationsOffset)),String)
             End Get
             Set(ByVal value As String)
-                Me.SetVariableValue((10 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((10 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -429,7 +429,7 @@ Partial Public Class RunSqlScript
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -491,7 +491,7 @@ Partial Public Class RunSqlScript
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -566,7 +566,7 @@ Partial Public Class RunSqlScript
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -581,8 +581,8 @@ Partial Public Class RunSqlScript
         End Sub
 
         Protected Overrides Sub SetValueTypeValues()
-            Me.SetVariableValue((11 + Me.locationsOffset), CType(Me.recAffected,Object))
-            Me.SetVariableValue((12 + Me.locationsOffset), CType(Me.time,Object))
+            Me.SetVariableValue((11 + Me.locationsOffset), Me.recAffected)
+            Me.SetVariableValue((12 + Me.locationsOffset), Me.time)
             MyBase.SetValueTypeValues
         End Sub
 
@@ -834,7 +834,7 @@ Partial Public Class RunSqlScript
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)

@@ -108,12 +108,12 @@ Partial Public Class Workflow1
                 Return CType(Me.GetVariableValue((0 + Me.locationsOffset)),Parameters)
             End Get
             Set(ByVal value As Parameters)
-                Me.SetVariableValue((0 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((0 + Me.locationsOffset), value)
             End Set
         End Property
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         ''' <summary>
@@ -196,7 +196,7 @@ Partial Public Class Workflow1
         End Property
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         ''' <summary>
@@ -293,7 +293,7 @@ Partial Public Class Workflow1
                 Return CType(Me.GetVariableValue((1 + Me.locationsOffset)),Entity.DBShema.DBDefinitionFile)
             End Get
             Set(ByVal value As Entity.DBShema.DBDefinitionFile)
-                Me.SetVariableValue((1 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((1 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -302,7 +302,7 @@ Partial Public Class Workflow1
                 Return CType(Me.GetVariableValue((2 + Me.locationsOffset)),DBVersion)
             End Get
             Set(ByVal value As DBVersion)
-                Me.SetVariableValue((2 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((2 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -313,12 +313,12 @@ Partial Public Class Workflow1
                 Return CType(Me.GetVariableValue((6 + Me.locationsOffset)),DBVersion)
             End Get
             Set(ByVal value As DBVersion)
-                Me.SetVariableValue((6 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((6 + Me.locationsOffset), value)
             End Set
         End Property
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -679,13 +679,13 @@ Partial Public Class Workflow1
         ''' loaded beforehand overwrites its slot with an old value.
         ''' </summary>
         Protected Overrides Sub SetValueTypeValues()
-            Me.SetVariableValue((3 + Me.locationsOffset), CType(Me.countMissing,Object))
-            Me.SetVariableValue((4 + Me.locationsOffset), CType(Me.countChanges,Object))
-            Me.SetVariableValue((5 + Me.locationsOffset), CType(Me.countNoChanges,Object))
-            Me.SetVariableValue((7 + Me.locationsOffset), CType(Me.CommandsCount,Object))
-            Me.SetVariableValue((8 + Me.locationsOffset), CType(Me.startDateTime,Object))
-            Me.SetVariableValue((9 + Me.locationsOffset), CType(Me.endDateTime,Object))
-            Me.SetVariableValue((10 + Me.locationsOffset), CType(Me.duration,Object))
+            Me.SetVariableValue((3 + Me.locationsOffset), Me.countMissing)
+            Me.SetVariableValue((4 + Me.locationsOffset), Me.countChanges)
+            Me.SetVariableValue((5 + Me.locationsOffset), Me.countNoChanges)
+            Me.SetVariableValue((7 + Me.locationsOffset), Me.CommandsCount)
+            Me.SetVariableValue((8 + Me.locationsOffset), Me.startDateTime)
+            Me.SetVariableValue((9 + Me.locationsOffset), Me.endDateTime)
+            Me.SetVariableValue((10 + Me.locationsOffset), Me.duration)
             MyBase.SetValueTypeValues
         End Sub
 
@@ -827,7 +827,7 @@ Partial Public Class Workflow1
         End Property
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)

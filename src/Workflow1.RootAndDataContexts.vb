@@ -209,7 +209,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -456,7 +456,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -534,7 +534,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -615,7 +615,7 @@ Partial Public Class Workflow1
                 Return CType(Me.GetVariableValue((12 + Me.locationsOffset)),String)
             End Get
             Set(ByVal value As String)
-                Me.SetVariableValue((12 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((12 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -638,7 +638,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -655,10 +655,10 @@ Partial Public Class Workflow1
         End Sub
 
         Protected Overrides Sub SetValueTypeValues()
-            Me.SetVariableValue((13 + Me.locationsOffset), CType(Me.RepStartDate,Object))
-            Me.SetVariableValue((14 + Me.locationsOffset), CType(Me.RepEndDate,Object))
-            Me.SetVariableValue((15 + Me.locationsOffset), CType(Me.RepDuration,Object))
-            Me.SetVariableValue((16 + Me.locationsOffset), CType(Me.RepRelDataResult,Object))
+            Me.SetVariableValue((13 + Me.locationsOffset), Me.RepStartDate)
+            Me.SetVariableValue((14 + Me.locationsOffset), Me.RepEndDate)
+            Me.SetVariableValue((15 + Me.locationsOffset), Me.RepDuration)
+            Me.SetVariableValue((16 + Me.locationsOffset), Me.RepRelDataResult)
             MyBase.SetValueTypeValues
         End Sub
 
@@ -841,7 +841,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1117,7 +1117,7 @@ Partial Public Class Workflow1
                 Return CType(Me.GetVariableValue((17 + Me.locationsOffset)),System.IO.StreamWriter)
             End Get
             Set(ByVal value As System.IO.StreamWriter)
-                Me.SetVariableValue((17 + Me.locationsOffset), CType(value,Object))
+                Me.SetVariableValue((17 + Me.locationsOffset), value)
             End Set
         End Property
 
@@ -1140,7 +1140,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1225,7 +1225,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1362,7 +1362,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1454,7 +1454,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -1546,7 +1546,7 @@ Partial Public Class Workflow1
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)

@@ -146,7 +146,7 @@ Partial Public Class WriteLineToLog
         End Sub
 
         Friend Shared Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
@@ -206,7 +206,7 @@ Partial Public Class WriteLineToLog
         End Sub
 
         Friend Shared Shadows Function GetCompiledDataContextCacheHelper(ByVal dataContextActivities As Object, ByVal activityContext As System.Activities.ActivityContext, ByVal compiledRoot As System.Activities.Activity, ByVal forImplementation As Boolean, ByVal compiledDataContextCount As Integer) As System.Activities.XamlIntegration.CompiledDataContext()
-            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(CType(dataContextActivities,Object), activityContext, compiledRoot, forImplementation, compiledDataContextCount)
+            Return System.Activities.XamlIntegration.CompiledDataContext.GetCompiledDataContextCache(dataContextActivities, activityContext, compiledRoot, forImplementation, compiledDataContextCount)
         End Function
 
         Public Overridable Shadows Sub SetLocationsOffset(ByVal locationsOffsetValue As Integer)
