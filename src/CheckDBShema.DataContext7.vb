@@ -22,7 +22,7 @@ Partial Public Class CheckDBShema
                 ' 4, so tmpLog is expected at index 19.
                 offset = (locationReferences.Count - 16)
             End If
-            ' This is shared state that the ForReadOnly constructors read to compute the same
+            ' This is shared state that the constructors of this class read to compute the same
             ' offset. It stays 0 until Validate has run.
             expectedLocationsCount = 16
             ' tmpLog must sit in the last of the 16 slots, with exactly this name and type String.

@@ -678,7 +678,7 @@ Partial Public Class RunSqlScript
         End Function
 #End Region
 
-#Region "Lambda Expression for '""Test erfolgreich!"" & vbCrLf & ""Änderungen wurden zurückgesetzt/verworfen!""'"
+#Region "Lambda Expression for '""Test erfolgreich!"" + vbNewLine + ""Änderungen wurden zurückgesetzt/verworfen!""'"
         ''' <summary>
         ''' Message for a successful test run. Its second line states that the changes were rolled
         ''' back.
@@ -730,7 +730,7 @@ Partial Public Class RunSqlScript
         End Function
 #End Region
 
-#Region "Lambda Expression for '""Script erfolgreich ausgeführt"" & vbCrLf & ""Änderungen wurden akzeptiert/übernommen!""'"
+#Region "Lambda Expression for '""Script erfolgreich ausgeführt"" + vbNewLine + ""Änderungen wurden akzeptiert/übernommen!""'"
         ''' <summary>
         ''' Message for a successful normal run. Its second line states that the changes were kept.
         ''' </summary>
@@ -781,7 +781,7 @@ Partial Public Class RunSqlScript
         End Function
 #End Region
 
-#Region "Lambda Expression for '""Es wurden keine Commands ausgeführt."" & vbCrLf & ""Es wurden keine Änderungen vorgenommen.""'"
+#Region "Lambda Expression for '""Es wurden keine Commands ausgeführt."" + vbNewLine + ""Es wurden keine Änderungen vorgenommen.""'"
         ''' <summary>
         ''' Message for a run in which no command was executed and nothing was changed.
         ''' </summary>

@@ -62,16 +62,16 @@ Partial Class RunSqlScript
                     Return dataContext.ValueType___Expr6Get()
                 Case 7
                     Dim dataContext As New RunSqlScript_TypedDataContext2(locations, True)
-                    ' This is a writable DatabaseInfo location. Assigning through it swaps the
-                    ' whole DatabaseInfo reference held in that location.
+                    ' This is a writable DatabaseInfo location. Assigning through it sets
+                    ' execScr.DBInfo.
                     Return dataContext.GetLocation(Of DatabaseInfo)(New System.Func(Of DatabaseInfo)(AddressOf dataContext.ValueType___Expr7Get), New System.Action(Of DatabaseInfo)(AddressOf dataContext.ValueType___Expr7Set))
                 Case 8
                     Dim dataContext As New RunSqlScript_TypedDataContext2_ForReadOnly(locations, True)
                     Return dataContext.ValueType___Expr8Get()
                 Case 9
                     Dim dataContext As New RunSqlScript_TypedDataContext2(locations, True)
-                    ' This is a writable Integer location. A write through the setter is stored at
-                    ' once, so a later read in the same run sees the new count.
+                    ' This is a writable Integer location. A write through the setter sets
+                    ' execScr.CmdTimeout at once, so a later read in the same run sees it.
                     Return dataContext.GetLocation(Of Integer)(New System.Func(Of Integer)(AddressOf dataContext.ValueType___Expr9Get), New System.Action(Of Integer)(AddressOf dataContext.ValueType___Expr9Set))
                 Case 10
                     Dim dataContext As New RunSqlScript_TypedDataContext2_ForReadOnly(locations, True)
@@ -147,7 +147,7 @@ Partial Class RunSqlScript
                 Case 31
                     Dim dataContext As New RunSqlScript_TypedDataContext4(locations, True)
                     ' This is a writable TimeSpan location, so whatever assigns it replaces the
-                    ' stored timeout rather than a copy.
+                    ' stored start time rather than a copy.
                     Return dataContext.GetLocation(Of System.TimeSpan)(New System.Func(Of System.TimeSpan)(AddressOf dataContext.ValueType___Expr31Get), New System.Action(Of System.TimeSpan)(AddressOf dataContext.ValueType___Expr31Set))
                 Case 32
                     ' This is the only expression evaluated through context 5. As with the others,

@@ -423,7 +423,7 @@ Partial Public Class Workflow1
             expressionId = 62
             Return true
         End If
-        ' itm and scriptFile match only in context 7, the scope in which itm is defined, fed from
+        ' itm matches only in context 7, the scope in which itm is defined, fed from
         ' newVersion.Tables.
         If ((isReference = false)  _
                     AndAlso (expressionText = "itm.SqlCreateTable(True, Params.DBInfo.DBAppType)")  _

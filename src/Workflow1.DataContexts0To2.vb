@@ -76,8 +76,8 @@ Partial Public Class Workflow1
         Public Sub New(ByVal locations As System.Collections.Generic.IList(Of System.Activities.LocationReference), ByVal activityContext As System.Activities.ActivityContext, ByVal computelocationsOffset As Boolean)
             MyBase.New(locations, activityContext, false)
             If computelocationsOffset Then
-                ' Uses the static count left by the last Validate call. Example: 11 visible
-                ' locations minus 11 expected gives offset 0, and 13 gives offset 2, because this
+                ' Uses the static count left by the last Validate call. Example: 1 visible
+                ' location minus 1 expected gives offset 0, and 3 gives offset 2, because this
                 ' scope's locations are the last ones in the list. If Validate has not run, the
                 ' count is 0 and the offset points past the end.
                 Me.SetLocationsOffset((locations.Count - expectedLocationsCount))
@@ -750,16 +750,17 @@ Partial Public Class Workflow1
         End Function
     End Class
 
+    ''' <summary>
+    ''' Read-only twin of the working-data context. Its reference properties have no setter; its
+    ''' expressions read the schema file, the versions and the parameters and compute log text
+    ''' and durations.
+    ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Activities", "4.0.0.0"),  _
      System.ComponentModel.Browsable(false),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Never)>  _
     Partial Private Class Workflow1_TypedDataContext2_ForReadOnly
         Inherits Workflow1_TypedDataContext1_ForReadOnly
 
-        ''' <summary>
-        ''' Read-only twin of the working-data context. Its reference properties have no setter, and
-        ''' its expressions only compute log text, the log path and the current time.
-        ''' </summary>
         Private locationsOffset As Integer
 
         Private Shared expectedLocationsCount As Integer

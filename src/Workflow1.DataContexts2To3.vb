@@ -111,7 +111,7 @@ Partial Public Class Workflow1
         
         Friend Function __Expr27GetTree() As Global.System.Linq.Expressions.Expression
             ' The Convert to Object makes this a reference comparison with Nothing, matching the
-            ' "Is Nothing" test in __Expr27Get.
+            ' "IsNot Nothing" test in __Expr27Get.
             Dim expr = Global.System.Linq.Expressions.Expression.Lambda(Of Global.System.Func(Of Boolean))(Global.System.Linq.Expressions.Expression.NotEqual(Global.System.Linq.Expressions.Expression.Convert(Global.System.Linq.Expressions.Expression.[Property](Global.System.Linq.Expressions.Expression.Constant(Me, GetType(Global.DBMigration.Workflow1.Workflow1_TypedDataContext2_ForReadOnly)), GetType(Global.DBMigration.Workflow1.Workflow1_TypedDataContext2_ForReadOnly).GetMethod("get_oldVersion", Global.System.Reflection.BindingFlags.Instance Or Global.System.Reflection.BindingFlags.NonPublic, Nothing, New Global.System.Type(-1) {}, Nothing)), GetType(Object)), Global.System.Linq.Expressions.Expression.Constant(Nothing, GetType(Object))), New Global.System.Linq.Expressions.ParameterExpression(-1) {})
             Return RewriteExpressionTree(expr)
         End Function

@@ -44,7 +44,7 @@ Partial Public Class Workflow1
         Private Shared expectedLocationsCount As Integer
         
         ''' <summary>
-        ''' Checks that the 13th slot from the end of the location list is "itm" of type Table.
+        ''' Checks that the last of the 13 slots of this context is "itm" of type Table.
         ''' Lower slots are left to the base class check. It returns False when the list is too
         ''' short or a slot does not match, and it records the expected count as a side effect.
         ''' </summary>

@@ -795,7 +795,7 @@ Partial Public Class Workflow1
                 Dim typedDataContext As Workflow1_TypedDataContext9 = DirectCast(compiledDataContexts(9), Workflow1_TypedDataContext9)
                 Return typedDataContext.GetLocation(Of Global.DBMigration.SqlScriptGenerator.DiffInfo)(AddressOf typedDataContext.ValueType___Expr82Get, AddressOf typedDataContext.ValueType___Expr82Set, expressionId, Me.rootActivity, activityContext)
             Case 83
-                ' Expressions 83 to 98 use context 10. Even ids from 88 to 98 and id 87 are
+                ' Expressions 83 to 98 use context 10. Ids 87, 89, 92, 94, 96 and 98 are
                 ' writable. The rest read through the read-only form.
                 Dim compiledDataContexts() As CompiledDataContext = Workflow1_TypedDataContext10_ForReadOnly.GetCompiledDataContextCacheHelper(Me.dataContextActivities, activityContext, Me.rootActivity, Me.forImplementation, 25)
 

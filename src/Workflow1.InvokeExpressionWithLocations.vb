@@ -53,7 +53,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext2_ForReadOnly = New Workflow1_TypedDataContext2_ForReadOnly(locations, true)
             Return context.ValueType___Expr5Get
         ElseIf (expressionId = 6) Then 
-            ' The third context class starts here. A given number is always paired with the same
+            ' Context 3 starts here. A given number is always paired with the same
             ' context class, and a new context is built from the supplied locations on every call.
             Dim context As Workflow1_TypedDataContext3_ForReadOnly = New Workflow1_TypedDataContext3_ForReadOnly(locations, true)
             Return context.ValueType___Expr6Get
@@ -144,7 +144,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext2 = New Workflow1_TypedDataContext2(locations, true)
             Return context.GetLocation(Of Entity.DBShema.DBVersion)(AddressOf context.ValueType___Expr33Get, AddressOf context.ValueType___Expr33Set)
         ElseIf (expressionId = 34) Then 
-            ' The fourth context class serves only 34 to 38, and none of them are assignable.
+            ' Context 4 serves only 34 to 38, and none of them are assignable.
             Dim context As Workflow1_TypedDataContext4_ForReadOnly = New Workflow1_TypedDataContext4_ForReadOnly(locations, true)
             Return context.ValueType___Expr34Get
         ElseIf (expressionId = 35) Then 
@@ -192,7 +192,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext2 = New Workflow1_TypedDataContext2(locations, true)
             Return context.GetLocation(Of System.Int32)(AddressOf context.ValueType___Expr48Get, AddressOf context.ValueType___Expr48Set)
         ElseIf (expressionId = 49) Then 
-            ' The fifth context class serves only 49 and 50.
+            ' Context 5 serves only 49 and 50.
             Dim context As Workflow1_TypedDataContext5_ForReadOnly = New Workflow1_TypedDataContext5_ForReadOnly(locations, true)
             Return context.ValueType___Expr49Get
         ElseIf (expressionId = 50) Then 
@@ -211,7 +211,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext2_ForReadOnly = New Workflow1_TypedDataContext2_ForReadOnly(locations, true)
             Return context.ValueType___Expr54Get
         ElseIf (expressionId = 55) Then 
-            ' The sixth context class covers 55 to 62 and 66 to 70, with 63 to 65 in the seventh
+            ' Context 6 covers 55 to 62 and 66 to 70, with 63 to 65 in context 7
             ' between them. The context is chosen by number, not by position in this list.
             Dim context As Workflow1_TypedDataContext6_ForReadOnly = New Workflow1_TypedDataContext6_ForReadOnly(locations, true)
             Return context.ValueType___Expr55Get
@@ -261,7 +261,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext6_ForReadOnly = New Workflow1_TypedDataContext6_ForReadOnly(locations, true)
             Return context.ValueType___Expr70Get
         ElseIf (expressionId = 71) Then 
-            ' In the ninth context class, 75 to 82 are mostly assignable. There is a Boolean at
+            ' In context 9, 75 to 82 are mostly assignable. There is a Boolean at
             ' 75, schema differences at 76 and 82, and counts at 77, 80 and 81.
             Dim context As Workflow1_TypedDataContext9_ForReadOnly = New Workflow1_TypedDataContext9_ForReadOnly(locations, true)
             Return context.ValueType___Expr71Get
@@ -301,7 +301,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext9 = New Workflow1_TypedDataContext9(locations, true)
             Return context.GetLocation(Of SqlScriptGenerator.DiffInfo)(AddressOf context.ValueType___Expr82Get, AddressOf context.ValueType___Expr82Set)
         ElseIf (expressionId = 83) Then 
-            ' The tenth context class holds the text targets 87, 89, 92, 94, 96 and 98. Each
+            ' Context 10 holds the text targets 87, 89, 92, 94, 96 and 98. Each
             ' assignable String location follows a read-only expression in the same context class.
             Dim context As Workflow1_TypedDataContext10_ForReadOnly = New Workflow1_TypedDataContext10_ForReadOnly(locations, true)
             Return context.ValueType___Expr83Get
@@ -360,12 +360,12 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext9_ForReadOnly = New Workflow1_TypedDataContext9_ForReadOnly(locations, true)
             Return context.ValueType___Expr101Get
         ElseIf (expressionId = 102) Then 
-            ' The eighth context class first appears at 102 and is used again at 119 to 125, 128
+            ' Context 8 first appears at 102 and is used again at 119 to 125, 128
             ' and 157, so its numbers are not contiguous.
             Dim context As Workflow1_TypedDataContext8_ForReadOnly = New Workflow1_TypedDataContext8_ForReadOnly(locations, true)
             Return context.ValueType___Expr102Get
         ElseIf (expressionId = 103) Then 
-            ' The eleventh context class serves 103, 104 and 111 to 118. The twelfth takes 105 to
+            ' Context 11 serves 103, 104 and 111 to 118. Context 12 takes 105 to
             ' 110 in between.
             Dim context As Workflow1_TypedDataContext11_ForReadOnly = New Workflow1_TypedDataContext11_ForReadOnly(locations, true)
             Return context.ValueType___Expr103Get
@@ -376,7 +376,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext12_ForReadOnly = New Workflow1_TypedDataContext12_ForReadOnly(locations, true)
             Return context.ValueType___Expr105Get
         ElseIf (expressionId = 106) Then 
-            ' This is the only assignable expression of the twelfth context class, a String.
+            ' This is the only assignable expression of context 12, a String.
             Dim context As Workflow1_TypedDataContext12 = New Workflow1_TypedDataContext12(locations, true)
             Return context.GetLocation(Of System.String)(AddressOf context.ValueType___Expr106Get, AddressOf context.ValueType___Expr106Set)
         ElseIf (expressionId = 107) Then 
@@ -429,7 +429,7 @@ Partial Public Class Workflow1
             Return context.ValueType___Expr122Get
         ElseIf (expressionId = 123) Then 
             Dim context As Workflow1_TypedDataContext8 = New Workflow1_TypedDataContext8(locations, true)
-            ' This is the only Int32 target of the eighth context class.
+            ' This is the only Int32 target of context 8.
             Return context.GetLocation(Of System.Int32)(AddressOf context.ValueType___Expr123Get, AddressOf context.ValueType___Expr123Set)
         ElseIf (expressionId = 124) Then 
             Dim context As Workflow1_TypedDataContext8_ForReadOnly = New Workflow1_TypedDataContext8_ForReadOnly(locations, true)
@@ -438,7 +438,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext8_ForReadOnly = New Workflow1_TypedDataContext8_ForReadOnly(locations, true)
             Return context.ValueType___Expr125Get
         ElseIf (expressionId = 126) Then 
-            ' The thirteenth context class serves only 126 and 127.
+            ' Context 13 serves only 126 and 127.
             Dim context As Workflow1_TypedDataContext13_ForReadOnly = New Workflow1_TypedDataContext13_ForReadOnly(locations, true)
             Return context.ValueType___Expr126Get
         ElseIf (expressionId = 127) Then 
@@ -448,7 +448,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext8_ForReadOnly = New Workflow1_TypedDataContext8_ForReadOnly(locations, true)
             Return context.ValueType___Expr128Get
         ElseIf (expressionId = 129) Then 
-            ' The fifteenth context class serves 129 to 134, with a single String target at 131.
+            ' Context 15 serves 129 to 134, with a single String target at 131.
             Dim context As Workflow1_TypedDataContext15_ForReadOnly = New Workflow1_TypedDataContext15_ForReadOnly(locations, true)
             Return context.ValueType___Expr129Get
         ElseIf (expressionId = 130) Then 
@@ -467,7 +467,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext15_ForReadOnly = New Workflow1_TypedDataContext15_ForReadOnly(locations, true)
             Return context.ValueType___Expr134Get
         ElseIf (expressionId = 135) Then 
-            ' The fourteenth context class covers 135 to 156. The exceptions are 140 and 141,
+            ' Context 14 covers 135 to 156. The exceptions are 140 and 141,
             ' which use the sixteenth, and 154 and 155, which use the seventeenth.
             Dim context As Workflow1_TypedDataContext14_ForReadOnly = New Workflow1_TypedDataContext14_ForReadOnly(locations, true)
             Return context.ValueType___Expr135Get
@@ -542,7 +542,7 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext8_ForReadOnly = New Workflow1_TypedDataContext8_ForReadOnly(locations, true)
             Return context.ValueType___Expr157Get
         ElseIf (expressionId = 158) Then 
-            ' The eighteenth context class serves only 158 to 160.
+            ' Context 18 serves only 158 to 160.
             Dim context As Workflow1_TypedDataContext18_ForReadOnly = New Workflow1_TypedDataContext18_ForReadOnly(locations, true)
             Return context.ValueType___Expr158Get
         ElseIf (expressionId = 159) Then 
@@ -552,13 +552,13 @@ Partial Public Class Workflow1
             Dim context As Workflow1_TypedDataContext18_ForReadOnly = New Workflow1_TypedDataContext18_ForReadOnly(locations, true)
             Return context.ValueType___Expr160Get
         ElseIf (expressionId = 161) Then 
-            ' From 161 to 179 the numbers return to the second context class, the same one used by
+            ' From 161 to 179 the numbers return to context 2, the same one used by
             ' 0 to 5 and most of 20 to 54.
             Dim context As Workflow1_TypedDataContext2_ForReadOnly = New Workflow1_TypedDataContext2_ForReadOnly(locations, true)
             Return context.ValueType___Expr161Get
         ElseIf (expressionId = 162) Then 
             Dim context As Workflow1_TypedDataContext2 = New Workflow1_TypedDataContext2(locations, true)
-            ' This is a DateTime target in the second context class, alongside the one at 3.
+            ' This is a DateTime target in context 2, alongside the one at 3.
             Return context.GetLocation(Of System.DateTime)(AddressOf context.ValueType___Expr162Get, AddressOf context.ValueType___Expr162Set)
         ElseIf (expressionId = 163) Then 
             Dim context As Workflow1_TypedDataContext2_ForReadOnly = New Workflow1_TypedDataContext2_ForReadOnly(locations, true)
@@ -571,7 +571,7 @@ Partial Public Class Workflow1
             Return context.ValueType___Expr165Get
         ElseIf (expressionId = 166) Then 
             Dim context As Workflow1_TypedDataContext2 = New Workflow1_TypedDataContext2(locations, true)
-            ' This is the only assignable TimeSpan in the second context class.
+            ' This is the only assignable TimeSpan in context 2.
             Return context.GetLocation(Of System.TimeSpan)(AddressOf context.ValueType___Expr166Get, AddressOf context.ValueType___Expr166Set)
         ElseIf (expressionId = 167) Then 
             Dim context As Workflow1_TypedDataContext2_ForReadOnly = New Workflow1_TypedDataContext2_ForReadOnly(locations, true)
