@@ -24,7 +24,7 @@ Imports System.Xaml
 Partial Public Class Workflow1
     Inherits Global.System.Activities.Activity
 
-#Region "Class Fields"
+#Region "Data contexts 3 to 5"
 
     Partial Private Class Workflow1_TypedDataContext3
 

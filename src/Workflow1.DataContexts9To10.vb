@@ -29,7 +29,7 @@ Partial Public Class Workflow1
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr79.
+        ''' Returns the expression tree of expression 79.
         ''' </summary>
         Friend Function __Expr79GetTree() As System.Linq.Expressions.Expression
             ' This tree must describe the same expression as __Expr79Get. If one changes without
@@ -50,7 +50,7 @@ Me.Params)
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr99.
+        ''' Returns the expression tree of expression 99.
         ''' </summary>
         Friend Function __Expr99GetTree() As System.Linq.Expressions.Expression
             ' StrDup(80, "-") yields one string of 80 hyphens, used as a separator line.
@@ -70,7 +70,7 @@ Microsoft.VisualBasic.StrDup(80,"-"))
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr100.
+        ''' Returns the expression tree of expression 100.
         ''' </summary>
         Friend Function __Expr100GetTree() As System.Linq.Expressions.Expression
             ' Reads Params.LogFilePath at evaluation time. A Nothing Params throws
@@ -91,7 +91,7 @@ Me.Params.LogFilePath)
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr101.
+        ''' Returns the expression tree of expression 101.
         ''' </summary>
         Friend Function __Expr101GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -254,7 +254,7 @@ Me.Params.LogFilePath)
         End Sub
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr87.
+        ''' Returns the expression tree of expression 87.
         ''' </summary>
         Friend Function __Expr87GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -293,7 +293,7 @@ Me.scriptText)
         End Sub
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr89.
+        ''' Returns the expression tree of expression 89.
         ''' </summary>
         Friend Function __Expr89GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -323,7 +323,7 @@ Me.scriptText)
         End Sub
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr92.
+        ''' Returns the expression tree of expression 92.
         ''' </summary>
         Friend Function __Expr92GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -353,7 +353,7 @@ Me.scriptText)
         End Sub
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr94.
+        ''' Returns the expression tree of expression 94.
         ''' </summary>
         Friend Function __Expr94GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -383,7 +383,7 @@ Me.scriptText)
         End Sub
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr96.
+        ''' Returns the expression tree of expression 96.
         ''' </summary>
         Friend Function __Expr96GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -413,7 +413,7 @@ Me.scriptText)
         End Sub
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr98.
+        ''' Returns the expression tree of expression 98.
         ''' </summary>
         Friend Function __Expr98GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -558,7 +558,7 @@ Partial Private Class Workflow1_TypedDataContext10_ForReadOnly
         End Sub
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr83.
+        ''' Returns the expression tree of expression 83.
         ''' </summary>
         Friend Function __Expr83GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -577,7 +577,7 @@ Me.tmpLog)
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr84.
+        ''' Returns the expression tree of expression 84.
         ''' </summary>
         Friend Function __Expr84GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -596,7 +596,7 @@ Me.Params.LogFilePath)
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr85.
+        ''' Returns the expression tree of expression 85.
         ''' </summary>
         Friend Function __Expr85GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of Integer)) = (Function()  _
@@ -615,7 +615,7 @@ Me.Status)
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr86.
+        ''' Returns the expression tree of expression 86.
         ''' </summary>
         Friend Function __Expr86GetTree() As System.Linq.Expressions.Expression
             ' The tree finds get_scriptText, get_NewTbl, get_Params, get_DBInfo, get_DBAppType and
@@ -638,7 +638,7 @@ Me.Status)
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr88.
+        ''' Returns the expression tree of expression 88.
         ''' </summary>
         Friend Function __Expr88GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -660,7 +660,7 @@ String.Concat(Me.scriptText,"GO"+vbCrLf))
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr90.
+        ''' Returns the expression tree of expression 90.
         ''' </summary>
         Friend Function __Expr90GetTree() As System.Linq.Expressions.Expression
             ' Returns the cached field, so it relies on GetValueTypeValues having run first, which
@@ -681,7 +681,7 @@ Me.tableStructChanged)
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr91.
+        ''' Returns the expression tree of expression 91.
         ''' </summary>
         Friend Function __Expr91GetTree() As System.Linq.Expressions.Expression
             ' Same name-based reflection as __Expr86GetTree, here for SqlUpdateTable with six
@@ -703,7 +703,7 @@ Me.tableStructChanged)
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr93.
+        ''' Returns the expression tree of expression 93.
         ''' </summary>
         Friend Function __Expr93GetTree() As System.Linq.Expressions.Expression
             Dim expressionTree AS System.Linq.Expressions.Expression(Of System.Func(Of String)) = (Function()  _
@@ -723,7 +723,7 @@ String.Concat(Me.scriptText,"GO"+vbCrLf))
         End Function
 
         ''' <summary>
-        ''' Returns an expression tree of property __Expr95.
+        ''' Returns the expression tree of expression 95.
         ''' </summary>
         Friend Function __Expr95GetTree() As System.Linq.Expressions.Expression
             ' Same name-based reflection as __Expr86GetTree. SqlUpdatePkAndUk receives NewTbl,
