@@ -189,8 +189,8 @@ Namespace Global.System.Activities
     Public Class WorkflowTerminatedException
         Inherits Exception
 
-        Public Sub New(message As String, innerException As Exception)
-            MyBase.New(message, innerException)
+        Public Sub New(message As String)
+            MyBase.New(message)
         End Sub
     End Class
 

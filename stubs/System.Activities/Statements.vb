@@ -155,7 +155,7 @@ Namespace Global.System.Activities.Statements
         Public Property Reason As InArgument(Of String)
 
         Friend Overrides Sub Run(env As ExecutionScope)
-            Throw New WorkflowTerminatedException(If(Reason Is Nothing, Nothing, CStr(Reason.CreateLocation(env).Value)), Nothing)
+            Throw New WorkflowTerminatedException(If(Reason Is Nothing, Nothing, CStr(Reason.CreateLocation(env).Value)))
         End Sub
     End Class
 
@@ -175,9 +175,8 @@ Namespace Global.System.Activities.Statements
         Friend Overrides Sub Run(env As ExecutionScope)
             Dim target As Object = TargetObject?.CreateLocation(env).Value
             Dim locations As List(Of Location) = Parameters.Select(Function(p) p.CreateLocation(env)).ToList()
-            Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.Instance
             Dim type As Type = target.GetType()
-            Dim method As MethodInfo = type.GetMethod(MethodName, flags, Nothing, Parameters.Select(Function(p) If(TypeOf p Is OutArgument, p.ArgumentType.MakeByRefType(), p.ArgumentType)).ToArray(), Nothing)
+            Dim method As MethodInfo = type.GetMethod(MethodName, BindingFlags.Public Or BindingFlags.Instance, Nothing, Parameters.Select(Function(p) If(TypeOf p Is OutArgument, p.ArgumentType.MakeByRefType(), p.ArgumentType)).ToArray(), Nothing)
             If method Is Nothing Then Throw New MissingMethodException(type.FullName, MethodName)
             Dim values() As Object = locations.Select(Function(l) l.Value).ToArray()
             Dim res As Object
